@@ -1,0 +1,215 @@
+Imports System.IO
+Imports System.Drawing.Drawing2D
+Imports System.Drawing.Imaging
+
+
+Public Class Resize
+
+    Public Shared Function ResizeImage(image As Image,
+                     size As Size,
+                     Optional preserveAspectRatio As Boolean = True) As Image
+        If image Is Nothing Then Return Nothing
+        Dim newWidth As Integer
+        Dim newHeight As Integer
+        If preserveAspectRatio Then
+            Dim originalWidth As Integer = image.Width
+            Dim originalHeight As Integer = image.Height
+            ' The smaller ratio is used so the result fits inside size. For example, 400×200 into
+            ' 100×100 gives ratios 0.25 and 0.5, so the result is 100×50.
+            Dim percentWidth As Single = CType(size.Width, Single) / CType(originalWidth, Single)
+            Dim percentHeight As Single = CType(size.Height, Single) / CType(originalHeight, Single)
+            Dim percent As Single = If(percentHeight < percentWidth, percentHeight, percentWidth)
+            ' A very thin image can round to 0 here. For example, 1000×1 into 10×10 gives a height
+            ' of 0, and New Bitmap then throws.
+            newWidth = CType(originalWidth * percent, Integer)
+            newHeight = CType(originalHeight * percent, Integer)
+        Else
+            newWidth = size.Width
+            newHeight = size.Height
+        End If
+        Dim newImage As Image = New Bitmap(newWidth, newHeight)
+        Using graphicsHandle As Graphics = Graphics.FromImage(newImage)
+            graphicsHandle.InterpolationMode = InterpolationMode.HighQualityBicubic
+            graphicsHandle.DrawImage(image, 0, 0, newWidth, newHeight)
+        End Using
+        Return newImage
+    End Function
+
+    Public Shared Function ResizeImage(image As Image,
+                     size As SizeF,
+                     Optional preserveAspectRatio As Boolean = True) As Image
+        If image Is Nothing Then Return Nothing
+        Dim newWidth As Integer
+        Dim newHeight As Integer
+        If preserveAspectRatio Then
+            Dim originalWidth As Integer = image.Width
+            Dim originalHeight As Integer = image.Height
+            Dim percentWidth As Single = CType(size.Width, Single) / CType(originalWidth, Single)
+            Dim percentHeight As Single = CType(size.Height, Single) / CType(originalHeight, Single)
+            Dim percent As Single = If(percentHeight < percentWidth, percentHeight, percentWidth)
+            newWidth = CType(originalWidth * percent, Integer)
+            newHeight = CType(originalHeight * percent, Integer)
+        Else
+            ' CInt rounds the fractional size to the nearest integer.
+            newWidth = CInt(size.Width)
+            newHeight = CInt(size.Height)
+        End If
+        Dim newImage As Image = New Bitmap(newWidth, newHeight)
+        Using graphicsHandle As Graphics = Graphics.FromImage(newImage)
+            graphicsHandle.InterpolationMode = InterpolationMode.HighQualityBicubic
+            graphicsHandle.DrawImage(image, 0, 0, newWidth, newHeight)
+        End Using
+        Return newImage
+    End Function
+
+    Public Shared Function ResizeImage(imagePath As String,
+                     size As Size,
+                     Optional preserveAspectRatio As Boolean = True) As Image
+
+        Dim newWidth As Integer
+        Dim newHeight As Integer
+
+        ' An empty path makes LoadImage return Nothing, which is handled on the next line.
+        Dim image As Image = Codes.LoadImage(imagePath)
+
+        If image Is Nothing Then Return Nothing
+        If preserveAspectRatio Then
+            Dim originalWidth As Integer = image.Width
+            Dim originalHeight As Integer = image.Height
+            Dim percentWidth As Single = CType(size.Width, Single) / CType(originalWidth, Single)
+            Dim percentHeight As Single = CType(size.Height, Single) / CType(originalHeight, Single)
+            Dim percent As Single = If(percentHeight < percentWidth, percentHeight, percentWidth)
+            newWidth = CType(originalWidth * percent, Integer)
+            newHeight = CType(originalHeight * percent, Integer)
+        Else
+            newWidth = size.Width
+            newHeight = size.Height
+        End If
+        Dim newImage As Image = New Bitmap(newWidth, newHeight)
+        Using graphicsHandle As Graphics = Graphics.FromImage(newImage)
+            graphicsHandle.InterpolationMode = InterpolationMode.HighQualityBicubic
+            graphicsHandle.DrawImage(image, 0, 0, newWidth, newHeight)
+        End Using
+        Return newImage
+    End Function
+
+    ''' <summary>
+    ''' Align Image For Icon
+    ''' </summary>
+    Public Shared Function AlignImageForIcon(_SvgFile As Image) As Image
+        If _SvgFile Is Nothing Then Return Nothing
+
+        If _SvgFile.Width < _SvgFile.Height Then
+            Dim j As New Bitmap(_SvgFile.Height, _SvgFile.Height)
+            Dim k As Graphics = Graphics.FromImage(j)
+            ' An odd difference gives a half-pixel offset. For example, 60×101 is drawn at x =
+            ' 20.5.
+            Dim vv As Double = (_SvgFile.Height - _SvgFile.Width) / 2
+            k.DrawImage(_SvgFile,
+                            New RectangleF(CSng(vv), 0, _SvgFile.Width, _SvgFile.Height),
+                            New RectangleF(0, 0, _SvgFile.Width, _SvgFile.Height),
+                            GraphicsUnit.Pixel)
+            _SvgFile = j
+        ElseIf _SvgFile.Width > _SvgFile.Height Then
+            Dim j As New Bitmap(_SvgFile.Width, _SvgFile.Width)
+            Dim k As Graphics = Graphics.FromImage(j)
+            Dim vv As Double = (_SvgFile.Width - _SvgFile.Height) / 2
+            k.DrawImage(_SvgFile,
+                            New RectangleF(0, CSng(vv), _SvgFile.Width, _SvgFile.Height),
+                            New RectangleF(0, 0, _SvgFile.Width, _SvgFile.Height),
+                            GraphicsUnit.Pixel)
+            _SvgFile = j
+        End If
+
+        Return _SvgFile
+    End Function
+
+    ''' <summary>
+    ''' Applies the same square padding as the overload above.
+    ''' </summary>
+    Public Shared Function AlignImageForIcon(_SvgFile As Image, _size As Size) As Image
+        If _SvgFile Is Nothing Then Return _SvgFile
+
+        If _SvgFile.Width < _SvgFile.Height Then
+            Dim j As New Bitmap(_SvgFile.Height, _SvgFile.Height)
+            Dim k As Graphics = Graphics.FromImage(j)
+            Dim vv As Double = (_SvgFile.Height - _SvgFile.Width) / 2
+            k.DrawImage(_SvgFile,
+                            New RectangleF(CSng(vv), 0, _SvgFile.Width, _SvgFile.Height),
+                            New RectangleF(0, 0, _SvgFile.Width, _SvgFile.Height),
+                            GraphicsUnit.Pixel)
+            _SvgFile = j
+        ElseIf _SvgFile.Width > _SvgFile.Height Then
+            Dim j As New Bitmap(_SvgFile.Width, _SvgFile.Width)
+            Dim k As Graphics = Graphics.FromImage(j)
+            Dim vv As Double = (_SvgFile.Width - _SvgFile.Height) / 2
+            k.DrawImage(_SvgFile,
+                            New RectangleF(0, CSng(vv), _SvgFile.Width, _SvgFile.Height),
+                            New RectangleF(0, 0, _SvgFile.Width, _SvgFile.Height),
+                            GraphicsUnit.Pixel)
+            _SvgFile = j
+        End If
+
+        Return _SvgFile
+    End Function
+
+    Public Shared Function CropImage(_nImage As Image, _x As Integer, _y As Integer, _w As Integer, _h As Integer) As Image
+        ' The result is (w+1)×(h+1), and the w×h source area is scaled to fill it. For example, a
+        ' 10×10 crop gives an 11×11 bitmap.
+        Dim srcB As New Bitmap(_w + 1, _h + 1)
+        Dim g As Graphics = Graphics.FromImage(srcB)
+
+        g.DrawImage(_nImage, New Rectangle(0, 0, _w + 1, _h + 1),
+                    New Rectangle(_x, _y, _w, _h), GraphicsUnit.Pixel)
+        g.Dispose()
+
+        Return srcB
+    End Function
+
+    Public Shared Function CropImage(_nImage As Image, _loc As Point, _size As Size) As Image
+        ' Same sizing rule as above: one pixel larger than _size in each direction.
+        Dim srcB As New Bitmap(_size.Width + 1, _size.Height + 1)
+        Dim g As Graphics = Graphics.FromImage(srcB)
+
+        g.DrawImage(_nImage, New Rectangle(0, 0, _size.Width + 1, _size.Height + 1),
+                    New Rectangle(_loc.X, _loc.Y, _size.Width, _size.Height), GraphicsUnit.Pixel)
+        g.Dispose()
+
+        Return srcB
+    End Function
+
+    Public Shared Function GetImageSize(_img As Byte()) As Size
+        Try
+            Dim img As Image
+
+            Dim strmImg As New System.IO.MemoryStream(_img)
+
+            ' validateImageData False skips full validation, so only enough of the data is parsed
+            ' to read the size.
+            img = Image.FromStream(strmImg, False, False)
+
+            Return img.Size
+        Catch ex As Exception
+            ' Nothing for a Size yields 0×0, so callers must treat Size.Empty as failure.
+            Return Nothing
+        End Try
+    End Function
+
+
+    Public Shared Function GetImageSize(_ImgPath As String) As Size
+        Try
+            Dim img As Image
+
+            Dim b As Byte() = FileIO.FileSystem.ReadAllBytes(_ImgPath)
+
+            Dim strmImg As New System.IO.MemoryStream(b)
+
+            img = Image.FromStream(strmImg, False, False)
+
+            Return img.Size
+        Catch ex As Exception
+            Return Nothing
+        End Try
+    End Function
+
+End Class

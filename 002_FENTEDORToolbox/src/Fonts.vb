@@ -1,0 +1,18 @@
+Imports System.Collections.ObjectModel
+Imports System.Drawing.Text
+
+Public Module Fonts
+    ''' <summary>
+    ''' Lists family names only, read afresh on each call from the fonts installed now.
+    ''' </summary>
+    Public Function GetInstalledFonts() As Collection(Of String)
+        Dim installedFontsCollection As New InstalledFontCollection()
+        Dim fontNames As New Collection(Of String)
+
+        For Each family As FontFamily In installedFontsCollection.Families
+            fontNames.Add(family.Name)
+        Next
+
+        Return fontNames
+    End Function
+End Module
