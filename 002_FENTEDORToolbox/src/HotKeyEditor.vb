@@ -47,7 +47,9 @@ Public Class HotKeyEditor
     End Sub
 
     Private Sub hkSelector_OK(sender As Object, e As EventArgs) Handles hkSelector.OK
-        mSelectedKey = hkSelector.Hotkey
+        ' A copy: the selector goes on writing its check boxes into its own key, which would
+        ' otherwise change the stored key while the next popup is edited and then cancelled.
+        mSelectedKey = New HotKey(hkSelector.Hotkey.Win, hkSelector.Hotkey.Shift, hkSelector.Hotkey.Ctrl, hkSelector.Hotkey.Alt, hkSelector.Hotkey.KeyCode)
         Me.Text = mSelectedKey.ToString
         ClosePopup()
     End Sub
@@ -85,7 +87,8 @@ Public Class HotKeyEditor
         ' Cleared before each popup so CloseUp can tell whether the user changed anything this
         ' time.
         hkSelector.Modified = False
-        hkSelector.Prepare(mSelectedKey)
+        ' Prepared from a copy, because the selector's Reset takes the prepared key as its own.
+        hkSelector.Prepare(New HotKey(mSelectedKey.Win, mSelectedKey.Shift, mSelectedKey.Ctrl, mSelectedKey.Alt, mSelectedKey.KeyCode))
     End Sub
 
     Private Sub PrepareButtons()

@@ -39,7 +39,7 @@ Public Class PaddingEditor
     ''' <summary>
     ''' Copies each change from the selector while the popup is still open.
     ''' </summary>
-    Private Sub hkSelector_StyleChanged(sender As Object, e As EventArgs) Handles hkSelector.StyleChanged
+    Private Sub hkSelector_StyleChanged(sender As Object, e As EventArgs) Handles hkSelector.EditValueChanged
         ObjectPadding = hkSelector.ObjectPadding
     End Sub
 

@@ -81,7 +81,7 @@ Namespace Colors
 			' Converts XYZ to linear sRGB. Inputs outside the sRGB gamut give channels below 0 or
 			' above 1.
 			c(0) = X * 3.241 - Y * 1.5374 - Z * 0.4986
-			c(1) = -X * 0.9692 + Y * 1.876 - Z * 0.0416
+			c(1) = -X * 0.9692 + Y * 1.876 + Z * 0.0416
 			c(2) = X * 0.0556 - Y * 0.204 + Z * 1.057
 			Dim i As Integer = 0
 			While i <= 2

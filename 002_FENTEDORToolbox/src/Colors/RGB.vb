@@ -250,32 +250,29 @@ Public Class RGB
     ''' Returns the ciexyz model of the calling RGB instance.
     ''' </summary>
     Public Function ToXYZ() As CIEXYZ
-        Dim R As Double = Nothing
-        Dim G As Double = Nothing
-        Dim B As Double = Nothing
+        Dim R As Double = Red / 255.0
+        Dim G As Double = Green / 255.0
+        Dim B As Double = Blue / 255.0
         Dim standard As Double = 0.04045
 
-        If Me.Red > standard Then
-            R = Math.Pow((Red + 0.055) / 1.055, 2.4)
+        If R > standard Then
+            R = Math.Pow((R + 0.055) / 1.055, 2.4)
         Else
-            R = Red / 12.92
+            R = R / 12.92
         End If
-        If Me.Green > standard Then
-            G = Math.Pow((Green + 0.055) / 1.055, 2.4)
+        If G > standard Then
+            G = Math.Pow((G + 0.055) / 1.055, 2.4)
         Else
-            G = Green / 12.92
+            G = G / 12.92
         End If
-        If Me.Blue > standard Then
-            B = Math.Pow((Blue + 0.055) / 1.055, 2.4)
+        If B > standard Then
+            B = Math.Pow((B + 0.055) / 1.055, 2.4)
         Else
-            B = Blue / 12.92
+            B = B / 12.92
         End If
 
-        R = (R * 0.4124 + G * 0.3576 + B * 0.1805) * 100.0
-        G = (R * 0.2126 + G * 0.7152 + B * 0.0722) * 100.0
-        B = (R * 0.0193 + G * 0.1192 + B * 0.9505) * 100.0
-
-        Return New CIEXYZ(R, G, B)
+        ' X, Y and Z on the 0 to 1 scale CIEXYZ keeps, each from the same linear R, G and B.
+        Return New CIEXYZ(R * 0.4124 + G * 0.3576 + B * 0.1805, R * 0.2126 + G * 0.7152 + B * 0.0722, R * 0.0193 + G * 0.1192 + B * 0.9505)
     End Function
     ''' <summary>
     ''' Returns the CIELab color model of the significant object.

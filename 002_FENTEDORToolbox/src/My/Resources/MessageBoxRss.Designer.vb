@@ -1,0 +1,88 @@
+Namespace My.Resources
+
+    '''<summary>
+    '''  A strongly-typed resource class, for looking up localized strings, etc.
+    '''</summary>
+    <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Resources.Tools.StronglyTypedResourceBuilder", "17.0.0.0"),  _
+     Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+    Friend Class MessageBoxRss
+
+        Private Shared resourceMan As Global.System.Resources.ResourceManager
+
+        Private Shared resourceCulture As Global.System.Globalization.CultureInfo
+
+        Friend Sub New()
+            MyBase.New()
+        End Sub
+
+        '''<summary>
+        '''  Returns the cached ResourceManager instance used by this class.
+        '''</summary>
+        <Global.System.ComponentModel.EditorBrowsableAttribute(Global.System.ComponentModel.EditorBrowsableState.Advanced)>  _
+        Friend Shared ReadOnly Property ResourceManager() As Global.System.Resources.ResourceManager
+            Get
+                If Object.ReferenceEquals(resourceMan, Nothing) Then
+                    Dim temp As Global.System.Resources.ResourceManager = New Global.System.Resources.ResourceManager("FENTEDOR.Toolbox.MessageBoxRss", GetType(MessageBoxRss).Assembly)
+                    resourceMan = temp
+                End If
+                Return resourceMan
+            End Get
+        End Property
+
+        '''<summary>
+        '''  Overrides the current thread's CurrentUICulture property for all
+        '''  resource lookups using this strongly typed resource class.
+        '''</summary>
+        <Global.System.ComponentModel.EditorBrowsableAttribute(Global.System.ComponentModel.EditorBrowsableState.Advanced)>  _
+        Friend Shared Property Culture() As Global.System.Globalization.CultureInfo
+            Get
+                Return resourceCulture
+            End Get
+            Set
+                resourceCulture = value
+            End Set
+        End Property
+
+        Friend Shared ReadOnly Property BtnAbort() As String
+            Get
+                Return ResourceManager.GetString("BtnAbort", resourceCulture)
+            End Get
+        End Property
+
+        Friend Shared ReadOnly Property BtnCancel() As String
+            Get
+                Return ResourceManager.GetString("BtnCancel", resourceCulture)
+            End Get
+        End Property
+
+        Friend Shared ReadOnly Property BtnIgnore() As String
+            Get
+                Return ResourceManager.GetString("BtnIgnore", resourceCulture)
+            End Get
+        End Property
+
+        Friend Shared ReadOnly Property BtnNo() As String
+            Get
+                Return ResourceManager.GetString("BtnNo", resourceCulture)
+            End Get
+        End Property
+
+        Friend Shared ReadOnly Property BtnOK() As String
+            Get
+                Return ResourceManager.GetString("BtnOK", resourceCulture)
+            End Get
+        End Property
+
+        Friend Shared ReadOnly Property BtnRetry() As String
+            Get
+                Return ResourceManager.GetString("BtnRetry", resourceCulture)
+            End Get
+        End Property
+
+        Friend Shared ReadOnly Property BtnYes() As String
+            Get
+                Return ResourceManager.GetString("BtnYes", resourceCulture)
+            End Get
+        End Property
+    End Class
+End Namespace
