@@ -301,7 +301,7 @@ Namespace DevExpress.XtraTreeList
                 gc.Tag = c
                 gc.SortMode = DataGridViewColumnSortMode.NotSortable
                 gc.ReadOnly = Not (check AndAlso c.OptionsColumn.AllowEdit)
-                If mGrid.Columns.Count = 0 Then gc.AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
+                If Not check AndAlso Not mGrid.Columns.Cast(Of DataGridViewColumn)().Any(Function(x) x.AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill) Then gc.AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
                 mGrid.Columns.Add(gc)
             Next
             mGrid.Rows.Clear()

@@ -722,6 +722,17 @@ Namespace DevExpress.XtraEditors
             Spin.ReadOnly = p.ReadOnly
         End Sub
 
+        ''' <summary>The value's own text: a whole number shows no decimals, as the real editor does.</summary>
+        Public Overrides Property Text As String
+            Get
+                If Editor Is Nothing Then Return MyBase.Text
+                Return CDbl(Value).ToString()
+            End Get
+            Set(value As String)
+                MyBase.Text = value
+            End Set
+        End Property
+
         Public Property Value As Decimal
             Get
                 Return Spin.Value

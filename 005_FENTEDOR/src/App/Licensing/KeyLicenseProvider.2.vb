@@ -383,8 +383,8 @@ Partial Friend Class KeyLicenseProvider
                 ._modulus = Nothing
             End With
 
-            While xmlTextReader.MoveToContent() <> Xml.XmlNodeType.None
-                If xmlTextReader.NodeType = Xml.XmlNodeType.Element Then
+            While xmlTextReader.MoveToContent() <> System.Xml.XmlNodeType.None
+                If xmlTextReader.NodeType = System.Xml.XmlNodeType.Element Then
                     Dim keyName As String = xmlTextReader.Name
 
                     If Me.ReadKeyValue(xmlTextReader, keyName, StringTable.StringTable.GetString(77738), Me._modulus) Then
@@ -405,7 +405,7 @@ Partial Friend Class KeyLicenseProvider
                         Continue While
                     End If
                     xmlTextReader.ReadString()
-                ElseIf xmlTextReader.NodeType = Xml.XmlNodeType.EndElement Then
+                ElseIf xmlTextReader.NodeType = System.Xml.XmlNodeType.EndElement Then
                     xmlTextReader.ReadEndElement()
                 Else
                     Throw New ArgumentException()

@@ -172,13 +172,13 @@ Partial Friend Class KeyLicenseProvider
 
                 Dim hash = StringTable.ComputeHash(System.Text.Encoding.Unicode.GetBytes(GetSegmentSource1()))
 
-                ' An enabled segment is bytes 3 and 11 of the hash, each at least two digits. For
-                ' example, bytes 7 and 42 give "0742-".
-                key = hash(3).ToString("00")
-                key &= hash(11).ToString("00") & "-"
+                ' An enabled segment is bytes 3 and 11 of the hash, each as two hex digits. For
+                ' example, bytes 7 and 42 give "072A-".
+                key = hash(3).ToString("X2")
+                key &= hash(11).ToString("X2") & "-"
 
             Else
-                key = "****"
+                key = "****-"
 
             End If
 
@@ -186,8 +186,8 @@ Partial Friend Class KeyLicenseProvider
 
                 Dim hash = StringTable.ComputeHash(System.Text.Encoding.Unicode.GetBytes(GetSegmentSource2()))
 
-                key &= hash(3).ToString("00")
-                key &= hash(11).ToString("00") & "-"
+                key &= hash(3).ToString("X2")
+                key &= hash(11).ToString("X2") & "-"
 
             Else
 
@@ -195,8 +195,8 @@ Partial Friend Class KeyLicenseProvider
                 ' earlier segment. Reordering the steps or changing an earlier segment changes
                 ' every later filler.
                 Dim hash = StringTable.ComputeHash(System.Text.Encoding.Unicode.GetBytes(key))
-                key &= hash(6).ToString("00")
-                key &= hash(7).ToString("00") & "-"
+                key &= hash(6).ToString("X2")
+                key &= hash(7).ToString("X2") & "-"
 
             End If
 
@@ -204,57 +204,57 @@ Partial Friend Class KeyLicenseProvider
 
                 Dim hash = StringTable.ComputeHash(System.Text.Encoding.Unicode.GetBytes(GetSegmentSource3()))
 
-                key &= hash(3).ToString("00")
-                key &= hash(11).ToString("00") & "-"
+                key &= hash(3).ToString("X2")
+                key &= hash(11).ToString("X2") & "-"
 
             Else
 
                 Dim hash = StringTable.ComputeHash(System.Text.Encoding.Unicode.GetBytes(key))
-                key &= hash(15).ToString("00")
-                key &= hash(7).ToString("00") & "-"
+                key &= hash(15).ToString("X2")
+                key &= hash(7).ToString("X2") & "-"
 
             End If
 
             If includeSegment4 = True Then
 
                 Dim hash = StringTable.ComputeHash(System.Text.Encoding.Unicode.GetBytes(GetSegmentSource4()))
-                key &= hash(3).ToString("00")
-                key &= hash(11).ToString("00") & "-"
+                key &= hash(3).ToString("X2")
+                key &= hash(11).ToString("X2") & "-"
 
             Else
 
                 Dim hash = StringTable.ComputeHash(System.Text.Encoding.Unicode.GetBytes(key))
-                key &= hash(2).ToString("00")
-                key &= hash(14).ToString("00") & "-"
+                key &= hash(2).ToString("X2")
+                key &= hash(14).ToString("X2") & "-"
 
             End If
 
             If includeSegment5 = True Then
 
                 Dim hash = StringTable.ComputeHash(System.Text.Encoding.Unicode.GetBytes(GetSegmentSource5()))
-                key &= hash(3).ToString("00")
-                key &= hash(11).ToString("00") & "-"
+                key &= hash(3).ToString("X2")
+                key &= hash(11).ToString("X2") & "-"
 
             Else
 
                 Dim hash = StringTable.ComputeHash(System.Text.Encoding.Unicode.GetBytes(key))
-                key &= hash(1).ToString("00")
-                key &= hash(9).ToString("00") & "-"
+                key &= hash(1).ToString("X2")
+                key &= hash(9).ToString("X2") & "-"
 
             End If
 
             If includeSegment6 = True Then
 
                 Dim hash = StringTable.ComputeHash(System.Text.Encoding.Unicode.GetBytes(GetSegmentSource6()))
-                key &= hash(3).ToString("00")
+                key &= hash(3).ToString("X2")
                 ' The last segment has no trailing hyphen.
-                key &= hash(11).ToString("00")
+                key &= hash(11).ToString("X2")
 
             Else
 
                 Dim hash = StringTable.ComputeHash(System.Text.Encoding.Unicode.GetBytes(key))
-                key &= hash(6).ToString("00")
-                key &= hash(8).ToString("00")
+                key &= hash(6).ToString("X2")
+                key &= hash(8).ToString("X2")
 
             End If
 
@@ -302,11 +302,11 @@ Partial Friend Class KeyLicenseProvider
 
                 Dim hash = StringTable.ComputeHash(System.Text.Encoding.Unicode.GetBytes(GetSegmentSource1()))
 
-                key = hash(3).ToString("00")
-                key &= hash(11).ToString("00") & "-"
+                key = hash(3).ToString("X2")
+                key &= hash(11).ToString("X2") & "-"
 
             Else
-                key = "****"
+                key = "****-"
 
             End If
 
@@ -314,14 +314,14 @@ Partial Friend Class KeyLicenseProvider
 
                 Dim hash = StringTable.ComputeHash(System.Text.Encoding.Unicode.GetBytes(GetSegmentSource2()))
 
-                key &= hash(3).ToString("00")
-                key &= hash(11).ToString("00") & "-"
+                key &= hash(3).ToString("X2")
+                key &= hash(11).ToString("X2") & "-"
 
             Else
 
                 Dim hash = StringTable.ComputeHash(System.Text.Encoding.Unicode.GetBytes(key))
-                key &= hash(6).ToString("00")
-                key &= hash(7).ToString("00") & "-"
+                key &= hash(6).ToString("X2")
+                key &= hash(7).ToString("X2") & "-"
 
             End If
 
@@ -329,55 +329,55 @@ Partial Friend Class KeyLicenseProvider
 
                 Dim hash = StringTable.ComputeHash(System.Text.Encoding.Unicode.GetBytes(GetSegmentSource3()))
 
-                key &= hash(3).ToString("00")
-                key &= hash(11).ToString("00") & "-"
+                key &= hash(3).ToString("X2")
+                key &= hash(11).ToString("X2") & "-"
 
             Else
 
                 Dim hash = StringTable.ComputeHash(System.Text.Encoding.Unicode.GetBytes(key))
-                key &= hash(15).ToString("00")
-                key &= hash(7).ToString("00") & "-"
+                key &= hash(15).ToString("X2")
+                key &= hash(7).ToString("X2") & "-"
 
             End If
 
             If includeSegment4 = True Then
 
                 Dim hash = StringTable.ComputeHash(System.Text.Encoding.Unicode.GetBytes(GetSegmentSource4()))
-                key &= hash(3).ToString("00")
-                key &= hash(11).ToString("00") & "-"
+                key &= hash(3).ToString("X2")
+                key &= hash(11).ToString("X2") & "-"
 
             Else
 
                 Dim hash = StringTable.ComputeHash(System.Text.Encoding.Unicode.GetBytes(key))
-                key &= hash(2).ToString("00")
-                key &= hash(14).ToString("00") & "-"
+                key &= hash(2).ToString("X2")
+                key &= hash(14).ToString("X2") & "-"
 
             End If
 
             If includeSegment5 = True Then
 
                 Dim hash = StringTable.ComputeHash(System.Text.Encoding.Unicode.GetBytes(GetSegmentSource5Primary()))
-                key &= hash(3).ToString("00")
-                key &= hash(11).ToString("00") & "-"
+                key &= hash(3).ToString("X2")
+                key &= hash(11).ToString("X2") & "-"
 
             Else
 
                 Dim hash = StringTable.ComputeHash(System.Text.Encoding.Unicode.GetBytes(key))
-                key &= hash(1).ToString("00")
-                key &= hash(9).ToString("00") & "-"
+                key &= hash(1).ToString("X2")
+                key &= hash(9).ToString("X2") & "-"
 
             End If
 
             If includeSegment6 = True Then
 
                 Dim hash = StringTable.ComputeHash(System.Text.Encoding.Unicode.GetBytes(GetSegmentSource6()))
-                key &= hash(3).ToString("00")
-                key &= hash(11).ToString("00")
+                key &= hash(3).ToString("X2")
+                key &= hash(11).ToString("X2")
             Else
 
                 Dim hash = StringTable.ComputeHash(System.Text.Encoding.Unicode.GetBytes(key))
-                key &= hash(6).ToString("00")
-                key &= hash(8).ToString("00")
+                key &= hash(6).ToString("X2")
+                key &= hash(8).ToString("X2")
 
             End If
 
@@ -398,7 +398,7 @@ Partial Friend Class KeyLicenseProvider
 
         Else
 
-            key = "****"
+            key = "****-"
 
         End If
 
@@ -412,8 +412,8 @@ Partial Friend Class KeyLicenseProvider
             ' Disabled segments use the same hash byte choices as the builders, so the filler for
             ' a given prefix matches what a fresh build produces.
             Dim hash = StringTable.ComputeHash(System.Text.Encoding.Unicode.GetBytes(key))
-            key &= hash(6).ToString("00")
-            key &= hash(7).ToString("00") & "-"
+            key &= hash(6).ToString("X2")
+            key &= hash(7).ToString("X2") & "-"
 
         End If
 
@@ -424,8 +424,8 @@ Partial Friend Class KeyLicenseProvider
         Else
 
             Dim hash = StringTable.ComputeHash(System.Text.Encoding.Unicode.GetBytes(key))
-            key &= hash(15).ToString("00")
-            key &= hash(7).ToString("00") & "-"
+            key &= hash(15).ToString("X2")
+            key &= hash(7).ToString("X2") & "-"
 
         End If
 
@@ -437,8 +437,8 @@ Partial Friend Class KeyLicenseProvider
         Else
 
             Dim hash = StringTable.ComputeHash(System.Text.Encoding.Unicode.GetBytes(key))
-            key &= hash(2).ToString("00")
-            key &= hash(14).ToString("00") & "-"
+            key &= hash(2).ToString("X2")
+            key &= hash(14).ToString("X2") & "-"
 
         End If
 
@@ -450,8 +450,8 @@ Partial Friend Class KeyLicenseProvider
         Else
 
             Dim hash = StringTable.ComputeHash(System.Text.Encoding.Unicode.GetBytes(key))
-            key &= hash(1).ToString("00")
-            key &= hash(9).ToString("00") & "-"
+            key &= hash(1).ToString("X2")
+            key &= hash(9).ToString("X2") & "-"
 
         End If
 
@@ -462,8 +462,8 @@ Partial Friend Class KeyLicenseProvider
         Else
 
             Dim hash = StringTable.ComputeHash(System.Text.Encoding.Unicode.GetBytes(key))
-            key &= hash(6).ToString("00")
-            key &= hash(8).ToString("00")
+            key &= hash(6).ToString("X2")
+            key &= hash(8).ToString("X2")
 
         End If
 
@@ -486,11 +486,11 @@ Partial Friend Class KeyLicenseProvider
 
                 Dim hash = StringTable.ComputeHash(System.Text.Encoding.Unicode.GetBytes(GetSegmentSource1()))
 
-                key = hash(3).ToString("00")
-                key &= hash(11).ToString("00") & "-"
+                key = hash(3).ToString("X2")
+                key &= hash(11).ToString("X2") & "-"
 
             Else
-                key = "****"
+                key = "****-"
 
             End If
 
@@ -498,14 +498,14 @@ Partial Friend Class KeyLicenseProvider
 
                 Dim hash = StringTable.ComputeHash(System.Text.Encoding.Unicode.GetBytes(GetSegmentSource2()))
 
-                key &= hash(3).ToString("00")
-                key &= hash(11).ToString("00") & "-"
+                key &= hash(3).ToString("X2")
+                key &= hash(11).ToString("X2") & "-"
 
             Else
 
                 Dim hash = StringTable.ComputeHash(System.Text.Encoding.Unicode.GetBytes(key))
-                key &= hash(6).ToString("00")
-                key &= hash(7).ToString("00") & "-"
+                key &= hash(6).ToString("X2")
+                key &= hash(7).ToString("X2") & "-"
 
             End If
 
@@ -513,55 +513,55 @@ Partial Friend Class KeyLicenseProvider
 
                 Dim hash = StringTable.ComputeHash(System.Text.Encoding.Unicode.GetBytes(GetSegmentSource3Secondary()))
 
-                key &= hash(3).ToString("00")
-                key &= hash(11).ToString("00") & "-"
+                key &= hash(3).ToString("X2")
+                key &= hash(11).ToString("X2") & "-"
 
             Else
 
                 Dim hash = StringTable.ComputeHash(System.Text.Encoding.Unicode.GetBytes(key))
-                key &= hash(15).ToString("00")
-                key &= hash(7).ToString("00") & "-"
+                key &= hash(15).ToString("X2")
+                key &= hash(7).ToString("X2") & "-"
 
             End If
 
             If includeSegment4 = True Then
 
                 Dim hash = StringTable.ComputeHash(System.Text.Encoding.Unicode.GetBytes(GetSegmentSource4()))
-                key &= hash(3).ToString("00")
-                key &= hash(11).ToString("00") & "-"
+                key &= hash(3).ToString("X2")
+                key &= hash(11).ToString("X2") & "-"
 
             Else
 
                 Dim hash = StringTable.ComputeHash(System.Text.Encoding.Unicode.GetBytes(key))
-                key &= hash(2).ToString("00")
-                key &= hash(14).ToString("00") & "-"
+                key &= hash(2).ToString("X2")
+                key &= hash(14).ToString("X2") & "-"
 
             End If
 
             If includeSegment5 = True Then
 
                 Dim hash = StringTable.ComputeHash(System.Text.Encoding.Unicode.GetBytes(GetSegmentSource5Secondary()))
-                key &= hash(3).ToString("00")
-                key &= hash(11).ToString("00") & "-"
+                key &= hash(3).ToString("X2")
+                key &= hash(11).ToString("X2") & "-"
 
             Else
 
                 Dim hash = StringTable.ComputeHash(System.Text.Encoding.Unicode.GetBytes(key))
-                key &= hash(1).ToString("00")
-                key &= hash(9).ToString("00") & "-"
+                key &= hash(1).ToString("X2")
+                key &= hash(9).ToString("X2") & "-"
 
             End If
 
             If includeSegment6 = True Then
 
                 Dim hash = StringTable.ComputeHash(System.Text.Encoding.Unicode.GetBytes(GetSegmentSource6()))
-                key &= hash(3).ToString("00")
-                key &= hash(11).ToString("00")
+                key &= hash(3).ToString("X2")
+                key &= hash(11).ToString("X2")
             Else
 
                 Dim hash = StringTable.ComputeHash(System.Text.Encoding.Unicode.GetBytes(key))
-                key &= hash(6).ToString("00")
-                key &= hash(8).ToString("00")
+                key &= hash(6).ToString("X2")
+                key &= hash(8).ToString("X2")
 
             End If
 

@@ -11,7 +11,7 @@ Partial Public Class frmActivate
     ''' Evaluated as a field initializer, so the hardware ID is read before the constructor body and
     ''' InitializeComponent run.
     ''' </summary>
-    Dim _serialNumber As String = HardwareIdentifier.GetHardwareID(True, False, True, True, False, False)
+    Dim _serialNumber As String = App.Licensing.KeyLicenseProvider.CreateLicenseKey(True, False, True, True, False, False)
     Dim _licenseRecord As ActivationSession = New ActivationSession
     Dim _userEmail As String = ""
     Dim _offers As New Offers

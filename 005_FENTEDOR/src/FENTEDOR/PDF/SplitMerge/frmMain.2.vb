@@ -172,7 +172,7 @@ Partial Public Class frmMain
         Windows.Forms.Application.Exit()
     End Sub
 
-    Private Sub BtnRemoveItem_Click(sender As Object, e As EventArgs) Handles btnRemoveItem.Click
+    Private Sub BtnRemoveItem_Click(sender As Object, e As EventArgs) Handles btnRemoveItem.Click, RemoveToolStripMenuItem.Click
         If tlSplit.FocusedNode IsNot Nothing Then
             If XtraMessageBox.Show("Are you sure you want to remove the selected item(s)?", "Confirm Removal", Windows.Forms.MessageBoxButtons.YesNo) = Windows.Forms.DialogResult.Yes Then
                 tlSplit.Nodes.Remove(tlSplit.FocusedNode)
@@ -180,7 +180,7 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Private Sub BtnClearItems_Click(sender As Object, e As EventArgs) Handles btnClearItems.Click
+    Private Sub BtnClearItems_Click(sender As Object, e As EventArgs) Handles btnClearItems.Click, ClearListToolStripMenuItem.Click
         If tlSplit.Nodes.Count > 0 Then
             If XtraMessageBox.Show("Are you sure you want to clear all items?", "Confirm Removal", Windows.Forms.MessageBoxButtons.YesNo) = Windows.Forms.DialogResult.Yes Then
                 tlSplit.Nodes.Clear()
@@ -189,13 +189,13 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Private Sub BtnTop_Click(sender As Object, e As EventArgs)
+    Private Sub BtnTop_Click(sender As Object, e As EventArgs) Handles btnTop.Click, SendToTopToolStripMenuItem.Click
         If tlSplit.FocusedNode IsNot Nothing Then
             tlSplit.SetNodeIndex(tlSplit.FocusedNode, 0)
         End If
     End Sub
 
-    Private Sub BtnUp_Click(sender As Object, e As EventArgs)
+    Private Sub BtnUp_Click(sender As Object, e As EventArgs) Handles btnUp.Click, SendUpToolStripMenuItem.Click
         Try
             If tlSplit.FocusedNode IsNot Nothing Then
                 tlSplit.SetNodeIndex(tlSplit.FocusedNode, tlSplit.GetNodeIndex(tlSplit.FocusedNode) + 1)
@@ -204,7 +204,7 @@ Partial Public Class frmMain
         End Try
     End Sub
 
-    Private Sub BtnDown_Click(sender As Object, e As EventArgs)
+    Private Sub BtnDown_Click(sender As Object, e As EventArgs) Handles btnDown.Click, MoveDownToolStripMenuItem.Click
         Try
             If tlSplit.FocusedNode IsNot Nothing Then
                 tlSplit.SetNodeIndex(tlSplit.FocusedNode, tlSplit.GetNodeIndex(tlSplit.FocusedNode) - 1)
@@ -213,7 +213,7 @@ Partial Public Class frmMain
         End Try
     End Sub
 
-    Private Sub BtnBottom_Click(sender As Object, e As EventArgs)
+    Private Sub BtnBottom_Click(sender As Object, e As EventArgs) Handles btnBottom.Click, MoveLastToolStripMenuItem.Click
         Try
             If tlSplit.FocusedNode IsNot Nothing Then
                 tlSplit.SetNodeIndex(tlSplit.FocusedNode, tlSplit.Nodes.Count - 1)
@@ -241,15 +241,15 @@ Partial Public Class frmMain
                         If pw.ShowDialog() = Windows.Forms.DialogResult.OK Then
                             ucMergeList.tlSplit.Nodes(i).SetValue(7, pw.Password)
                             Dim pages As Integer = PdfClass.NumberOfPages(strPath, pw.Password)
-                            tlSplit.Nodes.Add(IO.Path.GetFileNameWithoutExtension(strPath), "p1-p" & pages, 0, strPath, "", "", "", pw.Password)
+                            tlSplit.Nodes.Add(System.IO.Path.GetFileNameWithoutExtension(strPath), "p1-p" & pages, 0, strPath, "", "", "", pw.Password)
                         End If
                     Else
                         Dim pages As Integer = PdfClass.NumberOfPages(strPath, strPassword)
-                        tlSplit.Nodes.Add(IO.Path.GetFileNameWithoutExtension(strPath), "p1-p" & pages, 0, strPath, "", "", "", strPassword)
+                        tlSplit.Nodes.Add(System.IO.Path.GetFileNameWithoutExtension(strPath), "p1-p" & pages, 0, strPath, "", "", "", strPassword)
                     End If
                 Else
                     Dim pages As Integer = PdfClass.NumberOfPages(strPath, "")
-                    tlSplit.Nodes.Add(IO.Path.GetFileNameWithoutExtension(strPath), "p1-p" & pages, 0, strPath, "", "", "", strPassword)
+                    tlSplit.Nodes.Add(System.IO.Path.GetFileNameWithoutExtension(strPath), "p1-p" & pages, 0, strPath, "", "", "", strPassword)
                 End If
             Next
         End If
@@ -269,7 +269,7 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Private Sub ChkNone_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub ChkNone_CheckedChanged(sender As Object, e As EventArgs) Handles chkNone.CheckedChanged
         If chkNone.Checked Then tlSplit.Nodes.Clear()
         txtMergeRange.Enabled = chkCustomMerge.Checked
     End Sub
@@ -304,13 +304,14 @@ Partial Public Class frmMain
                     For i = 0 To tlSplit.Nodes.Count - 1
                         Try
                             Dim pages() As String
-                            pages = GetPages(CStr(tlSplit.Nodes(i).GetValue(1)))
+                            ' The "p" of a queued "p1-pN" is dropped, as GetPages reads numbers only.
+                            pages = GetPages(CStr(tlSplit.Nodes(i).GetValue(1)).Replace("p", ""))
                             ' clsearch is set on the first node and never cleared, so every Merge
                             ' call from then on receives True.
                             If i = 0 Then clsearch = True
                             ' The range in column 1 goes through GetPages. A node that throws is
                             ' marked as an error and the remaining nodes still merge.
-                            PdfClass.Merge(GetPath(tlSplit.Nodes(i)), pages, .txtOutput.Text, s, pdf, CStr(tlSplit.Nodes(i).GetValue(8)), clsearch)
+                            PdfClass.Merge(GetPath(tlSplit.Nodes(i)), pages, .txtOutput.Text, s, pdf, CStr(tlSplit.Nodes(i).GetValue(7)), clsearch)
                             tlSplit.Nodes(i).SetValue(2, 1) 'Success
                             ProgressBarControl2.Position = CInt((i + 1) / tlSplit.Nodes.Count * 100)
                         Catch ex As Exception
@@ -333,8 +334,7 @@ Partial Public Class frmMain
                         .PermitAnnotations = s.chkCommenting.Checked
                         .PermitExtractContent = s.chkCopy.Checked
                         .PermitPrint = s.chkPrint.Checked
-                        ' Accessibility extraction follows the same checkbox as copying.
-                        .PermitAccessibilityExtractContent = s.chkCopy.Checked
+                        ' PDFsharp 6 has no setting for accessibility extraction: it stays permitted.
                     End With
                     ' Metadata and security settings are assigned above so that they are part of
                     ' this save.
@@ -376,7 +376,7 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Private Sub UcMergeList_NodeChanged(e As DevExpress.XtraTreeList.Nodes.TreeListNode)
+    Private Sub UcMergeList_NodeChanged(e As DevExpress.XtraTreeList.Nodes.TreeListNode) Handles ucMergeList.NodeChanged
         ' Closing the viewer here lets the next click load the newly chosen file, because loading
         ' only happens when no document is open.
         If pdfMergeView.IsDocumentOpened Then pdfMergeView.CloseDocument()
@@ -415,7 +415,7 @@ Partial Public Class frmMain
         If chkCustomMerge.Checked Then tlSplit.Nodes.Clear()
     End Sub
 
-    Private Sub UcMergeList_NodeClicked(e As DevExpress.XtraTreeList.Nodes.TreeListNode)
+    Private Sub UcMergeList_NodeClicked(e As DevExpress.XtraTreeList.Nodes.TreeListNode) Handles ucMergeList.NodeClicked
         If e IsNot Nothing Then
             If Not pdfMergeView.IsDocumentOpened Then
                 pdfMergeView.LoadDocument(GetPath(e))
@@ -431,7 +431,7 @@ Partial Public Class frmMain
     ''' <summary>
     ''' Same as the simple merge, but only for merge-list nodes whose column 8 is checked.
     ''' </summary>
-    Private Sub chkSelectedList_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub chkSelectedList_CheckedChanged(sender As Object, e As EventArgs) Handles chkSelectedList.CheckedChanged
         If chkSelectedList.Checked Then tlSplit.Nodes.Clear()
         If chkSelectedList.Checked Then
             For i = 0 To ucMergeList.tlSplit.Nodes.Count - 1
@@ -445,15 +445,15 @@ Partial Public Class frmMain
                             If pw.ShowDialog() = Windows.Forms.DialogResult.OK Then
                                 ucMergeList.tlSplit.Nodes(i).SetValue(7, pw.Password)
                                 Dim pages As Integer = PdfClass.NumberOfPages(strPath, pw.Password)
-                                tlSplit.Nodes.Add(IO.Path.GetFileNameWithoutExtension(strPath), "p1-p" & pages, 0, strPath, "", "", "", pw.Password)
+                                tlSplit.Nodes.Add(System.IO.Path.GetFileNameWithoutExtension(strPath), "p1-p" & pages, 0, strPath, "", "", "", pw.Password)
                             End If
                         Else
                             Dim pages As Integer = PdfClass.NumberOfPages(strPath, strPassword)
-                            tlSplit.Nodes.Add(IO.Path.GetFileNameWithoutExtension(strPath), "p1-p" & pages, 0, strPath, "", "", "", strPassword)
+                            tlSplit.Nodes.Add(System.IO.Path.GetFileNameWithoutExtension(strPath), "p1-p" & pages, 0, strPath, "", "", "", strPassword)
                         End If
                     Else
                         Dim pages As Integer = PdfClass.NumberOfPages(strPath, "")
-                        tlSplit.Nodes.Add(IO.Path.GetFileNameWithoutExtension(strPath), "p1-p" & pages, 0, strPath, "", "", "", strPassword)
+                        tlSplit.Nodes.Add(System.IO.Path.GetFileNameWithoutExtension(strPath), "p1-p" & pages, 0, strPath, "", "", "", strPassword)
                     End If
                 End If
             Next

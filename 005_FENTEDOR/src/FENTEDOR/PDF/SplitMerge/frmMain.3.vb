@@ -25,7 +25,7 @@ Partial Public Class frmMain
 
     'Required by the Windows Form Designer
 
-    Private Sub frmMain_DragDrop(sender As Object, e As DragEventArgs)
+    Private Sub frmMain_DragDrop(sender As Object, e As DragEventArgs) Handles Me.DragDrop
         Try
             If Me.nfMain.SelectedPageIndex = 0 Then
                 ' Each tab takes only files ending in ".pdf", in any letter case. Page indexes map
@@ -62,7 +62,7 @@ Partial Public Class frmMain
         End Try
     End Sub
 
-    Private Sub BarButtonItem14_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub BarButtonItem14_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem14.ItemClick
         ' An Abort result ends the process at once through End, so FormClosing handlers do not
         ' run.
         If Me.mstLicense.Deactivate = DialogResult.Abort Then End
@@ -118,7 +118,7 @@ Partial Public Class frmMain
     Private Sub dgv01_CellValueChanged(sender As Object, e As CellValueChangedEventArgs) Handles dgv01.CellValueChanged
         Dim pagesExclude As New List(Of String)(capacity:=0)
         For p As Integer = 0 To tblPages.Rows.Count - 1
-            If CBool(tblPages.Rows(p)(2)) = True Then pagesExclude.Add(p)
+            If CBool(tblPages.Rows(p)(2)) = True Then pagesExclude.Add(tblPages.Rows(p)(0))
         Next
 
         ' Column 4 gets the same "|"-joined format that NodeClicked splits when the file is
@@ -134,7 +134,7 @@ Partial Public Class frmMain
         End Using
     End Sub
 
-    Private Sub pdfRemover_PasswordRequested(sender As Object, e As PdfPasswordRequestedEventArgs)
+    Private Sub pdfRemover_PasswordRequested(sender As Object, e As PdfPasswordRequestedEventArgs) Handles pdfRemover.PasswordRequested
         ' A password already stored in column 7 is reused, so each file prompts at most once.
         ' Nothing or an empty value falls through to the prompt.
         If Not IsNothing(Me.ucPdfListPageRemover.tlSplit.FocusedNode.GetValue(7)) AndAlso Me.ucPdfListPageRemover.tlSplit.FocusedNode.GetValue(7).ToString <> "" Then
@@ -162,7 +162,7 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Private Sub txtCompressSaveTo_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs)
+    Private Sub txtCompressSaveTo_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles txtCompressSaveTo.ButtonClick
         Using dlg As New OpenFolderDialog
             If dlg.ShowDialog(Me) = DialogResult.OK Then
                 txtCompressSaveTo.Text = dlg.SelectedPath
@@ -184,7 +184,7 @@ Partial Public Class frmMain
                                                                    ' The output keeps the input file name inside the
                                                                    ' chosen folder. For example, "C:\in\a.pdf" with
                                                                    ' folder "D:\out" gives "D:\out\a.pdf".
-                                                                   Dim output As String = System.IO.Path.Combine(txtCompressSaveTo.Text, System.IO.Path.GetFileName(ucPdfComp.tlSplit.Nodes(idx).GetValue(0)))
+                                                                   Dim output As String = System.IO.Path.Combine(txtCompressSaveTo.Text, System.IO.Path.GetFileName(ucPdfComp.tlSplit.Nodes(idx).GetValue(3)))
 
                                                                    ' A failure on one file is swallowed so the
                                                                    ' remaining files are still compressed.
@@ -198,6 +198,7 @@ Partial Public Class frmMain
 
                                                                    End Try
                                                                Next
+                                                               Return True
                                                            End Function)
                      Finally
                          ' This is set in Finally so the wait loop below ends even if the outer
@@ -264,7 +265,7 @@ Partial Public Class frmMain
         Me.txtImageQuality.Enabled = Me.chkCompressImage.Checked
     End Sub
 
-    Private Sub txtProtectSaveTo_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs)
+    Private Sub txtProtectSaveTo_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles txtProtectSaveTo.ButtonClick
         Using dlg As New OpenFolderDialog
             If dlg.ShowDialog(Me) = DialogResult.OK Then
                 txtProtectSaveTo.Text = dlg.SelectedPath
@@ -272,7 +273,7 @@ Partial Public Class frmMain
         End Using
     End Sub
 
-    Private Sub txtUprotectSaveTo_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs)
+    Private Sub txtUprotectSaveTo_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles txtUprotectSaveTo.ButtonClick
         Using dlg As New OpenFolderDialog
             If dlg.ShowDialog(Me) = DialogResult.OK Then
                 txtUprotectSaveTo.Text = dlg.SelectedPath

@@ -26,7 +26,7 @@ Partial Public Class frmMain
     ''' Handover file: the first line is the tool page index (0 to 5) and every later non-blank line
     ''' is a PDF path to load into that tool.
     ''' </summary>
-    Dim _currentPath As String = String.Concat(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), IO.Path.DirectorySeparatorChar, "CloseList.fn")
+    Dim _currentPath As String = String.Concat(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), System.IO.Path.DirectorySeparatorChar, "CloseList.fn")
     Public _Loading As Boolean = False
 
     Public Sub New()
@@ -41,7 +41,7 @@ Partial Public Class frmMain
         Me.Icon = LicenseCodes.SoftwareIcon
         AddHandler LicenseChecker.OnCheckedOK, AddressOf mstLicense.Checked
     End Sub
-    Private Sub txtName_ButtonClick(e As Object, [as] As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs)
+    Private Sub txtName_ButtonClick(e As Object, [as] As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles txtName.ButtonClick
         Try
             ' Resets the output name to the file's base name from column 0.
             If ucSplitList.tlSplit.FocusedNode Is Nothing = False Then txtName.Text = GetBaseName(ucSplitList.tlSplit.FocusedNode)
@@ -70,7 +70,7 @@ Partial Public Class frmMain
         Return e.GetValue(6).ToString
     End Function
 
-    Private Sub chkSinglePagePDF_CheckedChanged(e As Object, [as] As EventArgs)
+    Private Sub chkSinglePagePDF_CheckedChanged(e As Object, [as] As EventArgs) Handles chkSinglePagePDF.CheckedChanged
         If _Loading = True Then Return
 
         SetSettings()
@@ -301,7 +301,7 @@ Partial Public Class frmMain
         End Try
     End Sub
 
-    Private Sub ChkNotSet_CheckedChanged(e As Object, [as] As EventArgs)
+    Private Sub ChkNotSet_CheckedChanged(e As Object, [as] As EventArgs) Handles chkNotSet.CheckedChanged
         If _Loading = True Then Return
 
         SetSettings()
@@ -334,7 +334,7 @@ Partial Public Class frmMain
     ''' Setting the check boxes and spin edits below raises their change handlers, which write back
     ''' to the node through SetSettings unless _Loading is True.
     ''' </summary>
-    Private Sub UcSplitList_NodeChanged(e As TreeListNode)
+    Private Sub UcSplitList_NodeChanged(e As TreeListNode) Handles ucSplitList.NodeChanged
         If IsNothing(e) = True Then
             chkCustom.Checked = False
             chkEveyPage.Checked = False
@@ -396,7 +396,7 @@ Partial Public Class frmMain
             End If
         End If
     End Sub
-    Private Sub UcSplitList_NodeClicked(e As TreeListNode)
+    Private Sub UcSplitList_NodeClicked(e As TreeListNode) Handles ucSplitList.NodeClicked
         If e Is Nothing = False Then
             ' Loads the file only when the viewer is empty, which after a node change means the
             ' node had no setting.
@@ -418,7 +418,7 @@ Partial Public Class frmMain
 
         End If
     End Sub
-    Private Sub TxtFormat_SelectedIndexChanged(e As Object, [as] As EventArgs)
+    Private Sub TxtFormat_SelectedIndexChanged(e As Object, [as] As EventArgs) Handles txtFormat.SelectedIndexChanged
         Try
             If _Loading = True Then Return
             ' Column 6 stores the chosen output format per file.
@@ -428,6 +428,32 @@ Partial Public Class frmMain
 
         End Try
 
+    End Sub
+
+    Private Sub frmMain_DragEnter(sender As Object, e As DragEventArgs) Handles Me.DragEnter
+        ' Files can be dropped on the window; frmMain_DragDrop takes the PDF files.
+        If e.Data.GetDataPresent(DataFormats.FileDrop) Then e.Effect = DragDropEffects.Copy
+    End Sub
+
+    ' The Tools menu shows the page of each tool: 0 split, 1 merge, 2 page removal, 3 compress,
+    ' 4 protect, 5 unprotect.
+    Private Sub btnSplitMode_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnSplitMode.ItemClick
+        nfMain.SelectedPageIndex = 0
+    End Sub
+    Private Sub btnMergeMode_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnMergeMode.ItemClick
+        nfMain.SelectedPageIndex = 1
+    End Sub
+    Private Sub bbiPageRemover_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiPageRemover.ItemClick
+        nfMain.SelectedPageIndex = 2
+    End Sub
+    Private Sub bbiCompress_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiCompress.ItemClick
+        nfMain.SelectedPageIndex = 3
+    End Sub
+    Private Sub bbiProtect_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiProtect.ItemClick
+        nfMain.SelectedPageIndex = 4
+    End Sub
+    Private Sub bbiUnprotect_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiUnprotect.ItemClick
+        nfMain.SelectedPageIndex = 5
     End Sub
 
 End Class
