@@ -1,29 +1,23 @@
 ' Stands in for Syncfusion PDF (PdfLoadedDocument and the types its callers use), which is served
 ' only under a paid licence and must not be used. It hands the work on to an open PDFsharp document.
 Imports PdfSharp.Pdf
-Imports PdfSharp.Pdf.AcroForms
+Imports PdfSharp.Pdf.Advanced
 
 Namespace Syncfusion.Pdf.Parsing
     ''' <summary>An open PDFsharp document seen through the members the program calls.</summary>
     Public Class PdfLoadedDocument
-        Private ReadOnly _doc As PdfDocument
+        Friend ReadOnly Document As PdfDocument
 
         Public Sub New(document As PdfDocument)
-            _doc = document
+            Me.Document = document
         End Sub
 
         Public ReadOnly Property Pages As New Graphics.PdfLoadedPageCollection(Me)
 
-        Friend ReadOnly Property Document As PdfDocument
-            Get
-                Return _doc
-            End Get
-        End Property
-
         ''' <summary>The document's form, or Nothing when it has none.</summary>
         Public ReadOnly Property Form As PdfLoadedForm
             Get
-                If _doc.AcroForm Is Nothing Then Return Nothing
+                If Not Document.Internals.Catalog.Elements.ContainsKey("/AcroForm") Then Return Nothing
                 Return New PdfLoadedForm(Me)
             End Get
         End Property
@@ -56,7 +50,10 @@ Namespace Syncfusion.Pdf.Parsing
         End Sub
     End Class
 
-    ''' <summary>The top-level fields of the form (/AcroForm /Fields).</summary>
+    ''' <summary>
+    ''' The top-level fields of the form (/AcroForm /Fields), kept as plain dictionaries: PDFsharp's
+    ''' typed text fields need a font resolver.
+    ''' </summary>
     Public Class PdfLoadedFormFieldCollection
         Private ReadOnly _doc As PdfDocument
 
@@ -64,37 +61,37 @@ Namespace Syncfusion.Pdf.Parsing
             _doc = document
         End Sub
 
+        Private ReadOnly Property Fields As PdfArray
+            Get
+                Return _doc.Internals.Catalog.Elements.GetDictionary("/AcroForm").Elements.GetArray("/Fields")
+            End Get
+        End Property
+
         Public ReadOnly Property Count As Integer
             Get
-                Return _doc.AcroForm.Fields.Count
+                Return If(Fields Is Nothing, 0, Fields.Elements.Count)
             End Get
         End Property
 
         Default Public ReadOnly Property Item(index As Integer) As Interactive.PdfField
             Get
-                Return New Interactive.PdfField(_doc.AcroForm.Fields(index))
+                Return New Interactive.PdfField(Fields.Elements.GetReference(index))
             End Get
         End Property
 
-        ''' <summary>Takes the field out of the form and its widgets off the pages.</summary>
+        ''' <summary>Takes the field out of the form and its widgets (itself or its kids) off the pages.</summary>
         Public Sub Remove(field As Interactive.PdfField)
-            ' A field and its widgets are compared by their indirect references.
-            Dim widgets As New List(Of PdfSharp.Pdf.Advanced.PdfReference) From {field.Field.Reference}
-            If field.Field.HasKids Then
-                For k As Integer = 0 To field.Field.Fields.Count - 1
-                    widgets.Add(field.Field.Fields(k).Reference)
-                Next
-            End If
+            Dim widgets As New List(Of PdfReference) From {field.Reference}
+            Dim kids As PdfArray = CType(field.Reference.Value, PdfDictionary).Elements.GetArray("/Kids")
+            If kids IsNot Nothing Then widgets.AddRange(kids.Elements.OfType(Of PdfReference))
             For Each page As PdfPage In _doc.Pages
-                For i As Integer = page.Annotations.Count - 1 To 0 Step -1
-                    If widgets.Contains(page.Annotations(i).Reference) Then page.Annotations.Remove(page.Annotations(i))
+                Dim annots As PdfArray = page.Elements.GetArray("/Annots")
+                If annots Is Nothing Then Continue For
+                For i As Integer = annots.Elements.Count - 1 To 0 Step -1
+                    If widgets.Contains(annots.Elements.GetReference(i)) Then annots.Elements.RemoveAt(i)
                 Next
             Next
-            Dim fields As PdfArray = _doc.AcroForm.Fields
-            For i As Integer = fields.Elements.Count - 1 To 0 Step -1
-                Dim r = TryCast(fields.Elements(i), PdfSharp.Pdf.Advanced.PdfReference)
-                If r IsNot Nothing AndAlso r Is field.Field.Reference Then fields.Elements.RemoveAt(i)
-            Next
+            Fields.Elements.Remove(field.Reference)
         End Sub
     End Class
 End Namespace
@@ -131,12 +128,12 @@ Namespace Syncfusion.Pdf.Graphics
 End Namespace
 
 Namespace Syncfusion.Pdf.Interactive
-    ''' <summary>One form field of the document.</summary>
+    ''' <summary>One form field of the document, by its indirect reference.</summary>
     Public Class PdfField
-        Friend ReadOnly Field As PdfAcroField
+        Friend ReadOnly Reference As PdfReference
 
-        Friend Sub New(field As PdfAcroField)
-            Me.Field = field
+        Friend Sub New(reference As PdfReference)
+            Me.Reference = reference
         End Sub
     End Class
 End Namespace
