@@ -237,6 +237,7 @@ Public Class Filters
         imgAttribute.SetColorMatrix(clrMatrix)
         Dim srcRect As New Rectangle(0, 0, bmpImage.Width, bmpImage.Height)
         Dim g As Graphics = Graphics.FromImage(bmpImage)
+        g.CompositingMode = Drawing2D.CompositingMode.SourceCopy
         g.DrawImage(bmpImage, srcRect, srcRect.X, srcRect.Y, srcRect.Width, srcRect.Height, GraphicsUnit.Pixel, imgAttribute)
         Return bmpImage
     End Function

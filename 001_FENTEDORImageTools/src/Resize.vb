@@ -154,12 +154,10 @@ Public Class Resize
     End Function
 
     Public Shared Function CropImage(_nImage As Image, _x As Integer, _y As Integer, _w As Integer, _h As Integer) As Image
-        ' The result is (w+1)×(h+1), and the w×h source area is scaled to fill it. For example, a
-        ' 10×10 crop gives an 11×11 bitmap.
-        Dim srcB As New Bitmap(_w + 1, _h + 1)
+        Dim srcB As New Bitmap(_w, _h)
         Dim g As Graphics = Graphics.FromImage(srcB)
 
-        g.DrawImage(_nImage, New Rectangle(0, 0, _w + 1, _h + 1),
+        g.DrawImage(_nImage, New Rectangle(0, 0, _w, _h),
                     New Rectangle(_x, _y, _w, _h), GraphicsUnit.Pixel)
         g.Dispose()
 
@@ -167,11 +165,10 @@ Public Class Resize
     End Function
 
     Public Shared Function CropImage(_nImage As Image, _loc As Point, _size As Size) As Image
-        ' Same sizing rule as above: one pixel larger than _size in each direction.
-        Dim srcB As New Bitmap(_size.Width + 1, _size.Height + 1)
+        Dim srcB As New Bitmap(_size.Width, _size.Height)
         Dim g As Graphics = Graphics.FromImage(srcB)
 
-        g.DrawImage(_nImage, New Rectangle(0, 0, _size.Width + 1, _size.Height + 1),
+        g.DrawImage(_nImage, New Rectangle(0, 0, _size.Width, _size.Height),
                     New Rectangle(_loc.X, _loc.Y, _size.Width, _size.Height), GraphicsUnit.Pixel)
         g.Dispose()
 

@@ -42,6 +42,7 @@ Public Module Transactions
         Try
             Transaction.Commit()
             Transaction.Dispose()
+            Transaction = Nothing
             Return True
         Catch ex As Exception
             ' After a failed commit, roll back so no pending transaction stays on the connection.
@@ -107,12 +108,10 @@ Public Module Transactions
     End Function
 
     Public Function IsDbLocked() As Boolean
-        ' This depends only on whether the field was ever assigned. EndTransaction does not clear
-        ' it.
         If Transaction Is Nothing Then
-            Return True
-        Else
             Return False
+        Else
+            Return True
         End If
     End Function
 End Module

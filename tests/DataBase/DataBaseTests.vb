@@ -57,19 +57,21 @@ Public Class DataBaseTests
         Assert.False(IsTableExists(New DataTable With {.TableName = "tblNone"}))
     End Sub
 
-    <Fact> Public Sub BeginEndTransaction_Commits_IsDbLockedFollowsField()
+    <Fact> Public Sub BeginEndTransaction_Commits_IsDbLockedWhileOpen()
         Transaction = Nothing
-        Assert.True(IsDbLocked())
+        Assert.False(IsDbLocked())
         CheckOptionsTable()
-        Assert.True(BeginTransaction())
-        Assert.False(IsDbLocked())
-        SaveOptions("t", "1")
-        Assert.True(EndTransaction())
-        Assert.False(IsDbLocked())
+        For i = 1 To 2
+            Assert.True(BeginTransaction())
+            Assert.True(IsDbLocked())
+            SaveOptions("t", CStr(i))
+            Assert.True(EndTransaction())
+            Assert.False(IsDbLocked())
+        Next
         Using c As New SQLiteConnection("Data Source=" & path), cmd As New SQLiteCommand("Select Value From tblOptions Where Key=@k", c)
             c.Open()
             cmd.Parameters.AddWithValue("@k", "t")
-            Assert.Equal("1", cmd.ExecuteScalar())
+            Assert.Equal("2", cmd.ExecuteScalar())
         End Using
     End Sub
 

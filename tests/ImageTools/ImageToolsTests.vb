@@ -92,11 +92,11 @@ Public Class FilterTests
         Assert.Equal(128, CInt(c.A)) : Near(135, c.R) : Near(120, c.G) : Near(94, c.B)
     End Sub
 
-    <Fact> Public Sub Negative_InvertsInPlace()
-        Dim b = Solid(2, 2, Color.FromArgb(200, 100, 0))
+    <Fact> Public Sub Negative_InvertsInPlace_AlphaKept()
+        Dim b = Solid(2, 2, Color.FromArgb(128, 100, 150, 50))
         Assert.Same(b, Filters.Negative(b))
         Dim c = b.GetPixel(0, 0)
-        Near(55, c.R) : Near(155, c.G) : Near(255, c.B)
+        Near(128, c.A) : Near(155, c.R) : Near(105, c.G) : Near(205, c.B)
     End Sub
 
     <Fact> Public Sub XRay_InvertedGray_Opaque()
@@ -149,15 +149,16 @@ Public Class ResizeTests
         Assert.Equal(New Size(10, 10), Resize.AlignImageForIcon(Solid(10, 4, Color.Red), New Size(16, 16)).Size)
     End Sub
 
-    <Fact> Public Sub CropImage_IsOnePixelLarger()
+    <Fact> Public Sub CropImage_ExactArea_PixelForPixel()
         Dim src = Solid(20, 20, Color.Blue)
-        Using g = Graphics.FromImage(src)
-            g.FillRectangle(Brushes.Red, 10, 0, 10, 10)
-        End Using
-        Dim r = CType(Resize.CropImage(src, 10, 0, 10, 10), Bitmap)
-        Assert.Equal(New Size(11, 11), r.Size)
-        Assert.Equal(Color.FromArgb(255, 255, 0, 0), r.GetPixel(5, 5))
-        Assert.Equal(New Size(11, 11), Resize.CropImage(src, New Point(0, 0), New Size(10, 10)).Size)
+        src.SetPixel(10, 5, Color.Red)
+        Dim r = CType(Resize.CropImage(src, 10, 5, 10, 10), Bitmap)
+        Assert.Equal(New Size(10, 10), r.Size)
+        Assert.Equal(Color.FromArgb(255, 255, 0, 0), r.GetPixel(0, 0))
+        Assert.Equal(Color.FromArgb(255, 0, 0, 255), r.GetPixel(1, 0))
+        r = CType(Resize.CropImage(src, New Point(10, 5), New Size(10, 10)), Bitmap)
+        Assert.Equal(New Size(10, 10), r.Size)
+        Assert.Equal(Color.FromArgb(255, 255, 0, 0), r.GetPixel(0, 0))
     End Sub
 
     <Fact> Public Sub GetImageSize_FromBytesAndPath_BadFileEmpty()
