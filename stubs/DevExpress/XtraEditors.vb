@@ -147,7 +147,10 @@ Namespace DevExpress.XtraEditors
             Dim x = img.Width + IndentBetweenImageAndText
             TextRenderer.DrawText(e.Graphics, Text, Font, New Rectangle(x, 0, Math.Max(0, Width - x), Height), ForeColor, TextFormatFlags.VerticalCenter Or TextFormatFlags.WordBreak)
         End Sub
-        ''' <summary>Horizontal grows the label to its text; the other modes keep the designer's size.</summary>
+        ''' <summary>
+        ''' Horizontal grows the label to its text; Vertical keeps its width and grows its height to the
+        ''' text; Default keeps the designer's size.
+        ''' </summary>
         Public Property AutoSizeMode As LabelAutoSizeMode
             Get
                 Return mAutoSizeMode
@@ -157,6 +160,21 @@ Namespace DevExpress.XtraEditors
                 AutoSize = (value = LabelAutoSizeMode.Horizontal)
             End Set
         End Property
+
+        Protected Overrides Sub SetBoundsCore(x As Integer, y As Integer, width As Integer, height As Integer, specified As BoundsSpecified)
+            If mAutoSizeMode = LabelAutoSizeMode.Vertical Then height = Math.Max(height, GetPreferredSize(New Size(width, 0)).Height)
+            MyBase.SetBoundsCore(x, y, width, height, specified)
+        End Sub
+
+        Protected Overrides Sub OnTextChanged(e As EventArgs)
+            MyBase.OnTextChanged(e)
+            If mAutoSizeMode = LabelAutoSizeMode.Vertical Then SetBoundsCore(Left, Top, Width, Height, BoundsSpecified.Height)
+        End Sub
+
+        Protected Overrides Sub OnFontChanged(e As EventArgs)
+            MyBase.OnFontChanged(e)
+            If mAutoSizeMode = LabelAutoSizeMode.Vertical Then SetBoundsCore(Left, Top, Width, Height, BoundsSpecified.Height)
+        End Sub
     End Class
 
     Public Class PanelControl

@@ -60,7 +60,7 @@ Public Class LicensingTests
 
     ''' <summary>The activation window shown on its online page, filled in unless told otherwise.</summary>
     Private Function OpenForm(fill As Boolean, Optional agree As Boolean = True) As frmActivate
-        _form = New frmActivate()
+        _form = New frmActivate With {.LicenseControl = New Licenser With {.SoftwareLogo = New Bitmap(1, 1)}}
         _form.Show()
         _form.rbOnline.Checked = True
         If fill Then
@@ -80,13 +80,15 @@ Public Class LicensingTests
     End Function
 
     <Fact>
-    Public Sub StartWithoutLicenceOpensActivationWindowAndEndsWhenItIsClosed()
+    Public Sub StartWithoutLicenceOpensActivationWindowWithItsHeaderAndEndsWhenItIsClosed()
         Dim seen As Boolean = False
         Dim watcher As New Windows.Forms.Timer With {.Interval = 100}
         AddHandler watcher.Tick, Sub()
                                      Dim activation = Application.OpenForms.OfType(Of frmActivate)().FirstOrDefault()
                                      If activation Is Nothing OrElse Not activation.Visible Then Return
-                                     seen = True
+                                     seen = activation.pbLogo.Image IsNot Nothing AndAlso activation.lblSoftware.Text = "Softwarename: FENTEDOR" AndAlso
+                                         activation.lblVersion.Text = "Versionsnummer: " & GetType(frmActivate).Assembly.GetName().Version.ToString() AndAlso
+                                         activation.lblVersion.Height >= activation.lblVersion.PreferredHeight
                                      activation.Close()
                                  End Sub
         watcher.Start()

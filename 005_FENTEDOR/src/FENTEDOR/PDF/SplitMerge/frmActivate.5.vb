@@ -6,6 +6,13 @@ Namespace FENTEDOR.PDF.SplitMerge
     Partial Public Class frmActivate
         Inherits DevExpress.XtraEditors.XtraForm
 
+        ''' <summary>The header shows the logo of the licence component, the program's name and its version.</summary>
+        Private Sub frmActivate_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+            Me.pbLogo.Image = Me.LicenseControl.SoftwareLogo
+            Me.lblSoftware.Text = "Softwarename: " & My.Application.Info.Title
+            Me.lblVersion.Text = "Versionsnummer: " & My.Application.Info.Version.ToString()
+        End Sub
+
         ''' <summary>The first required entry left empty, "" when all are given.</summary>
         Private Function MissingField() As String
             If Me.txt_0_Serial.Text.Trim = "" Then Return "the serial number"
