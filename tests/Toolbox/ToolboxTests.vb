@@ -358,6 +358,48 @@ Public Class ValueTests
         Assert.Equal("0,0,0", rgbOf(New CIELab(0, 0, 0).ToRGB()))
     End Sub
 
+    <Fact> Public Sub Lab_BackToRgb_ThroughTheReferenceWhite()
+        For Each c In {New RGB(255, 128, 0), New RGB(128, 128, 128), New RGB(255, 255, 255)}
+            Dim back = c.ToLab().ToRGB()
+            For Each d In {back.Red - c.Red, back.Green - c.Green, back.Blue - c.Blue}
+                Assert.InRange(CInt(d), -1, 1)
+            Next
+        Next
+    End Sub
+
+    ''' <summary>Each compound colour's hue lies at its offset from the source hue, round the circle.</summary>
+    <Fact> Public Sub CompoundColors_HuesAtTheirOffsets()
+        Dim offsets As New Dictionary(Of Enums.CompoundModes, Integer()) From {
+            {Enums.CompoundModes.SplitComplements, {135, 0, -135}}, {Enums.CompoundModes.Triads, {0, 120, -120}},
+            {Enums.CompoundModes.Tetrads, {0, 90, 180, -90}}, {Enums.CompoundModes.Quintads, {0, 72, 144, 216, 288}},
+            {Enums.CompoundModes.Analogous, {45, 0, -45}}}
+        For Each source In {New RGB(255, 128, 0), New RGB(51, 102, 153)}
+            Dim h0 = CType(source.ToHSV(), HSV).H
+            For Each mode In offsets.Keys
+                Dim hues = source.CompoundColors(mode).Select(Function(c) CType(New RGB(c).ToHSV(), HSV).H)
+                Assert.All(hues.Zip(offsets(mode), Function(h, o) ((h - h0 - o) Mod 360 + 540) Mod 360 - 180), Sub(d As Double) Assert.InRange(d, -1.5, 1.5))
+            Next
+        Next
+    End Sub
+
+    <Fact> Public Sub Hsl_FractionsPercentsAndConstructors()
+        Dim rgbOf = Function(c As RGB) String.Format("{0},{1},{2}", c.Red, c.Green, c.Blue)
+        Dim hsl As New HSL With {.H = 0.5, .S = 0.5, .L = 0.25}
+        Assert.Equal((0.5, 0.25, 0.5, 0.25), (hsl.S, hsl.L, CDbl(hsl.Saturation), CDbl(hsl.Luminance)))
+        Assert.Equal("32,96,96", rgbOf(hsl.ToRGB()))
+        hsl.S = 50
+        hsl.L = 25
+        Assert.Equal((0.5, 0.25), (hsl.S, hsl.L))
+        Assert.Equal("255,165,0", rgbOf(New HSL(Color.Orange).ToRGB()))
+        Assert.Equal("255,165,0", rgbOf(New HSL("#FFA500").ToRGB()))
+    End Sub
+
+    <Fact> Public Sub RgbAndYuv_AsDictionaryKeys()
+        Dim d As New Dictionary(Of Object, String) From {{New RGB(200, 200, 200), "rgb"}, {New YUV(0.5, 0.1, 0.2), "yuv"}}
+        Assert.Equal("rgb", d(New RGB(200, 200, 200)))
+        Assert.Equal("yuv", d(New YUV(0.5, 0.1, 0.2)))
+    End Sub
+
 End Class
 
 End Namespace

@@ -66,10 +66,10 @@ Namespace Colors
 		End Function
 
 		''' <summary>
-		''' Inverts the CIE Lab transform without scaling by a reference white. Values at or below
-		''' the bound use the linear segment, with 16/116 as its offset. CIEXYZ then clamps the
-		''' result. For example, L=100, A=0, B=0 gives x=y=z=1, which is stored as X=0.9505, Y=1,
-		''' Z=1. L=0 gives 0 on the linear segment.
+		''' Inverts the CIE Lab transform and scales by the D65 reference white (0.9505, 1, 1.089).
+		''' Values at or below the bound use the linear segment, with 16/116 as its offset. CIEXYZ
+		''' then clamps the result. For example, L=100, A=0, B=0 gives X=0.9505, Y=1, Z=1.089. L=0
+		''' gives 0 on the linear segment.
 		''' </summary>
 		Private Function ToXYZ() As CIEXYZ
 			Dim x As New Double, y As New Double, z As New Double
@@ -95,7 +95,7 @@ Namespace Colors
 				z = (z - 0.13793103448275862) / 7.787
 			End If
 
-			Return New CIEXYZ(x, y, z)
+			Return New CIEXYZ(x * 0.9505, y, z * 1.089)
 		End Function
 
 		''' <summary>

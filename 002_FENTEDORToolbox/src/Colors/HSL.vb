@@ -18,9 +18,15 @@ Namespace Colors
         End Sub
 
         Public Sub New(ByVal color As Color)
+            With New RGB(color).ToHSL()
+                Me.Hue = .Hue
+                Me.Saturation = .Saturation
+                Me.Luminance = .Luminance
+            End With
         End Sub
 
         Public Sub New(ByVal hex As String)
+            Me.New(New HEX(hex).ToColor())
         End Sub
 
 #End Region
@@ -95,13 +101,13 @@ Namespace Colors
         End Property
         Public Property S As Double
             Get
-                Return _Saturation / 100
+                Return _Saturation
             End Get
             Set(value As Double)
                 If value < 1 Then
-                    _Saturation = value * 100
-                Else
                     _Saturation = value
+                Else
+                    _Saturation = value / 100
                 End If
             End Set
         End Property
@@ -122,13 +128,13 @@ Namespace Colors
         End Property
         Public Property L As Double
             Get
-                Return _Luminance / 100
+                Return _Luminance
             End Get
             Set(value As Double)
                 If value < 1 Then
-                    _Luminance = value * 100
-                Else
                     _Luminance = value
+                Else
+                    _Luminance = value / 100
                 End If
             End Set
         End Property

@@ -68,7 +68,7 @@ Namespace Colors
             ' channel. For H 90, S 1 and V 1, hue is 1.5 and x is 0.5, so the result is r 0.5, g
             ' 1, b 0.
             Dim chroma As Double = V * S
-            Dim hue As Double = H / 60
+            Dim hue As Double = ((H Mod 360 + 360) Mod 360) / 60
             Dim x As Double = chroma * (1 - Math.Abs(hue Mod 2 - 1))
 
             Dim r, g, b As Double

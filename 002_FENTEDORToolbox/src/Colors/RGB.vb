@@ -114,7 +114,7 @@ Public Class RGB
         Return Me = CType(obj, RGB)
     End Function
     Public Overrides Function GetHashCode() As Integer
-        Return CInt(Math.Pow(Math.Pow(Me.Red.GetHashCode(), Me.Green.GetHashCode()), Me.Blue.GetHashCode()))
+        Return ((Me.Red.GetHashCode() Xor Me.Green.GetHashCode()) Xor Me.Blue.GetHashCode())
     End Function
 
     ''' <summary>

@@ -82,7 +82,7 @@ Public Class YUV
         Return Me = CType(obj, YUV)
     End Function
     Public Overrides Function GetHashCode() As Integer
-        Return CInt(Math.Pow(Math.Pow(Me.Y.GetHashCode(), Me.U.GetHashCode()), Me.V.GetHashCode()))
+        Return ((Me.Y.GetHashCode() Xor Me.U.GetHashCode()) Xor Me.V.GetHashCode())
     End Function
 
     ''' <summary>
