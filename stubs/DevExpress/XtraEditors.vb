@@ -397,7 +397,8 @@ Namespace DevExpress.XtraEditors
 
     ''' <summary>
     ''' An editor with a drop-down window (PopupForm). The button at index 0 (ActionButtonIndex)
-    ''' opens it; ShowPopup raises BeforePopup and Popup, ClosePopup raises CloseUp and Closed.
+    ''' opens it; ShowPopup raises BeforePopup and Popup, ClosePopup raises CloseUp and Closed. While
+    ''' it is open the focus is in it, and closing gives the focus back to the editor.
     ''' </summary>
     Public MustInherit Class PopupBaseEdit
         Inherits ButtonEdit
@@ -457,9 +458,8 @@ Namespace DevExpress.XtraEditors
             mCloser = New OutsideClick(Me)
             Application.AddMessageFilter(mCloser)
             f.Show(FindForm())
-            ' The focus stays in the editor, as with a drop-down list.
-            f.ActiveControl = Nothing
-            Focus()
+            ' The popup's control takes the focus; Mono then gives it to a control clicked in the popup.
+            FocusPopup()
             RaiseEvent Popup(Me, EventArgs.Empty)
         End Sub
 
@@ -469,15 +469,21 @@ Namespace DevExpress.XtraEditors
             mPopupForm = Nothing
             Application.RemoveMessageFilter(mCloser)
             RaiseEvent CloseUp(Me, New CloseUpEventArgs(EditValue))
+            If f.ContainsFocus Then Focus()
             f.Hide()
             EmptyPopup(f)
             f.Dispose()
             RaiseEvent Closed(Me, New ClosedEventArgs())
         End Sub
 
+        Private Sub FocusPopup()
+            If mPopupForm.Controls.Count > 0 Then mPopupForm.Controls(0).Focus()
+        End Sub
+
         ''' <summary>
         ''' Closes the drop-down when a mouse button goes down on a form other than the drop-down
-        ''' (or a dialog it opened), outside the editor.
+        ''' (or a dialog it opened), outside the editor. One going down on the drop-down while the
+        ''' focus is elsewhere brings the focus back into it first.
         ''' </summary>
         Private Class OutsideClick
             Implements IMessageFilter
@@ -490,6 +496,7 @@ Namespace DevExpress.XtraEditors
                 Dim c = Control.FromHandle(m.HWnd)
                 Dim popup = mEdit.mPopupForm
                 Dim form = c?.FindForm()
+                If popup IsNot Nothing AndAlso form Is popup AndAlso Not popup.ContainsFocus Then mEdit.FocusPopup()
                 If popup Is Nothing OrElse form Is Nothing OrElse form Is popup OrElse form.Owner Is popup Then Return False
                 Do While c IsNot Nothing
                     If c Is mEdit Then Return False
@@ -501,7 +508,7 @@ Namespace DevExpress.XtraEditors
         End Class
     End Class
 
-    ''' <summary>The drop-down window: shown without taking the focus from the editor.</summary>
+    ''' <summary>The drop-down window: shown without activating it, so that the editor's form stays active.</summary>
     Public Class PopupForm
         Inherits Form
         Protected Overrides ReadOnly Property ShowWithoutActivation As Boolean

@@ -181,7 +181,7 @@ Public Class HotKeyTests
         Dim f = Host(ed)
         ed.SelectedKey = New HotKey(False, False, True, False, Keys.A)
         PressEditorButton(ed, 0)
-        Assert.True(ed.IsPopupOpen)
+        Assert.True(ed.IsPopupOpen AndAlso ed.PopupForm.ContainsFocus)
         Dim sel = ed.Properties.PopupControl.Controls(0)
         Assert.True(Find(Of CheckEdit)(sel, "chkControl").Checked)
         Find(Of CheckEdit)(sel, "chkShift").Checked = True
@@ -224,13 +224,16 @@ Public Class EditorTests
         ed.ShowPopup()
         Dim sel = ed.Properties.PopupControl.Controls(0)
         Assert.True(Find(Of CheckEdit)(sel, "chkUnderline").Checked)
+        ' A click as Mono makes it: the button going down selects the box, going up clicks it.
         Dim italic = Find(Of CheckEdit)(sel, "chkItalic")
-        italic.Focus()
-        italic.Checked = True
+        italic.Select()
+        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(italic, {EventArgs.Empty})
         Assert.Equal(FontStyle.Bold Or FontStyle.Underline Or FontStyle.Italic, ed.FontStyle)
+        Assert.Equal(3, changes)
         Click(sel, "btnRegular")
         Assert.False(ed.IsPopupOpen)
         Assert.Equal(FontStyle.Regular, ed.FontStyle)
+        Assert.True(ed.ContainsFocus)
         f.Close()
     End Sub
 
