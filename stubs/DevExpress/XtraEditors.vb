@@ -688,6 +688,7 @@ Namespace DevExpress.XtraEditors
     ''' <summary>A number between Properties.MinValue and MaxValue, on a NumericUpDown.</summary>
     Public Class SpinEdit
         Inherits TextEdit
+        Private mRaisedValue As Decimal
 
         Public Sub New()
             AddHandler Spin.ValueChanged, Sub() OnEditValueChanged()
@@ -740,9 +741,12 @@ Namespace DevExpress.XtraEditors
             End Set
         End Property
 
+        ''' <summary>Follows the text as it is typed: Mono's NumericUpDown takes typed text in only now and then.</summary>
         Public Property Value As Decimal
             Get
-                Return Spin.Value
+                Dim typed As Decimal
+                If Not Decimal.TryParse(Spin.Text, typed) Then Return Spin.Value
+                Return Math.Min(Math.Max(typed, Spin.Minimum), Spin.Maximum)
             End Get
             Set(value As Decimal)
                 Spin.Value = Math.Min(Math.Max(value, Spin.Minimum), Spin.Maximum)
@@ -757,6 +761,17 @@ Namespace DevExpress.XtraEditors
                 Me.Value = If(value Is Nothing, 0D, CDec(value))
             End Set
         End Property
+
+        ''' <summary>
+        ''' As DevExpress does, EditValueChanged only when the value really changes: not on every text
+        ''' write, nor for a text that is no number (reading Value then would have Mono put back the old one).
+        ''' </summary>
+        Protected Overrides Sub OnEditValueChanged()
+            Dim typed As Decimal
+            If Not Decimal.TryParse(Spin.Text, typed) OrElse Value = mRaisedValue Then Return
+            mRaisedValue = Value
+            MyBase.OnEditValueChanged()
+        End Sub
     End Class
 
     ''' <summary>

@@ -262,6 +262,19 @@ Public Class EditorTests
         f.Close()
     End Sub
 
+    <Fact> Public Sub PaddingController_FollowsTheTypedText()
+        Dim pc As New PaddingController()
+        Dim f = Host(pc)
+        ' Top's text box, cleared and then typed into.
+        Dim box = Find(Of SpinEdit)(pc, "txtTop").Controls(0).Controls.OfType(Of TextBox)().Single()
+        box.Text = ""
+        For Each key In "11"
+            box.SelectedText = key
+        Next
+        Assert.Equal(11, pc.ObjectPadding.Top)
+        f.Close()
+    End Sub
+
     <Fact> Public Sub ToolStripItems_FollowTheirHostedControls()
         Dim check As New ToolStripCheckBox With {.Text = "Snap"}
         Dim number As New ToolStripNumberEdit With {.MinValue = 0, .MaxValue = 50}
