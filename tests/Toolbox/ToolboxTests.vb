@@ -181,7 +181,7 @@ Public Class HotKeyTests
         Dim f = Host(ed)
         ed.SelectedKey = New HotKey(False, False, True, False, Keys.A)
         PressEditorButton(ed, 0)
-        Assert.True(ed.IsPopupOpen)
+        Assert.True(ed.IsPopupOpen AndAlso ed.PopupForm.ContainsFocus)
         Dim sel = ed.Properties.PopupControl.Controls(0)
         Assert.True(Find(Of CheckEdit)(sel, "chkControl").Checked)
         Find(Of CheckEdit)(sel, "chkShift").Checked = True
@@ -224,13 +224,16 @@ Public Class EditorTests
         ed.ShowPopup()
         Dim sel = ed.Properties.PopupControl.Controls(0)
         Assert.True(Find(Of CheckEdit)(sel, "chkUnderline").Checked)
+        ' A click as Mono makes it: the button going down selects the box, going up clicks it.
         Dim italic = Find(Of CheckEdit)(sel, "chkItalic")
-        italic.Focus()
-        italic.Checked = True
+        italic.Select()
+        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(italic, {EventArgs.Empty})
         Assert.Equal(FontStyle.Bold Or FontStyle.Underline Or FontStyle.Italic, ed.FontStyle)
+        Assert.Equal(3, changes)
         Click(sel, "btnRegular")
         Assert.False(ed.IsPopupOpen)
         Assert.Equal(FontStyle.Regular, ed.FontStyle)
+        Assert.True(ed.ContainsFocus)
         f.Close()
     End Sub
 
@@ -256,6 +259,19 @@ Public Class EditorTests
         ed.ClosePopup()
         Assert.Equal(New Padding(9, 2, 3, 4), ed.ObjectPadding)
         Assert.Equal(New Padding(9, 2, 3, 4).ToString(), ed.Text)
+        f.Close()
+    End Sub
+
+    <Fact> Public Sub PaddingController_FollowsTheTypedText()
+        Dim pc As New PaddingController()
+        Dim f = Host(pc)
+        ' Top's text box, cleared and then typed into.
+        Dim box = Find(Of SpinEdit)(pc, "txtTop").Controls(0).Controls.OfType(Of TextBox)().Single()
+        box.Text = ""
+        For Each key In "11"
+            box.SelectedText = key
+        Next
+        Assert.Equal(11, pc.ObjectPadding.Top)
         f.Close()
     End Sub
 
@@ -356,6 +372,48 @@ Public Class ValueTests
         Dim lab = white.ToLab()
         Assert.Equal((100, 0, 0), (lab.L, lab.A, lab.B))
         Assert.Equal("0,0,0", rgbOf(New CIELab(0, 0, 0).ToRGB()))
+    End Sub
+
+    <Fact> Public Sub Lab_BackToRgb_ThroughTheReferenceWhite()
+        For Each c In {New RGB(255, 128, 0), New RGB(128, 128, 128), New RGB(255, 255, 255)}
+            Dim back = c.ToLab().ToRGB()
+            For Each d In {back.Red - c.Red, back.Green - c.Green, back.Blue - c.Blue}
+                Assert.InRange(CInt(d), -1, 1)
+            Next
+        Next
+    End Sub
+
+    ''' <summary>Each compound colour's hue lies at its offset from the source hue, round the circle.</summary>
+    <Fact> Public Sub CompoundColors_HuesAtTheirOffsets()
+        Dim offsets As New Dictionary(Of Enums.CompoundModes, Integer()) From {
+            {Enums.CompoundModes.SplitComplements, {135, 0, -135}}, {Enums.CompoundModes.Triads, {0, 120, -120}},
+            {Enums.CompoundModes.Tetrads, {0, 90, 180, -90}}, {Enums.CompoundModes.Quintads, {0, 72, 144, 216, 288}},
+            {Enums.CompoundModes.Analogous, {45, 0, -45}}}
+        For Each source In {New RGB(255, 128, 0), New RGB(51, 102, 153)}
+            Dim h0 = CType(source.ToHSV(), HSV).H
+            For Each mode In offsets.Keys
+                Dim hues = source.CompoundColors(mode).Select(Function(c) CType(New RGB(c).ToHSV(), HSV).H)
+                Assert.All(hues.Zip(offsets(mode), Function(h, o) ((h - h0 - o) Mod 360 + 540) Mod 360 - 180), Sub(d As Double) Assert.InRange(d, -1.5, 1.5))
+            Next
+        Next
+    End Sub
+
+    <Fact> Public Sub Hsl_FractionsPercentsAndConstructors()
+        Dim rgbOf = Function(c As RGB) String.Format("{0},{1},{2}", c.Red, c.Green, c.Blue)
+        Dim hsl As New HSL With {.H = 0.5, .S = 0.5, .L = 0.25}
+        Assert.Equal((0.5, 0.25, 0.5, 0.25), (hsl.S, hsl.L, CDbl(hsl.Saturation), CDbl(hsl.Luminance)))
+        Assert.Equal("32,96,96", rgbOf(hsl.ToRGB()))
+        hsl.S = 50
+        hsl.L = 25
+        Assert.Equal((0.5, 0.25), (hsl.S, hsl.L))
+        Assert.Equal("255,165,0", rgbOf(New HSL(Color.Orange).ToRGB()))
+        Assert.Equal("255,165,0", rgbOf(New HSL("#FFA500").ToRGB()))
+    End Sub
+
+    <Fact> Public Sub RgbAndYuv_AsDictionaryKeys()
+        Dim d As New Dictionary(Of Object, String) From {{New RGB(200, 200, 200), "rgb"}, {New YUV(0.5, 0.1, 0.2), "yuv"}}
+        Assert.Equal("rgb", d(New RGB(200, 200, 200)))
+        Assert.Equal("yuv", d(New YUV(0.5, 0.1, 0.2)))
     End Sub
 
 End Class
