@@ -185,7 +185,7 @@ Public Class SplitTests
     <Theory>
     <InlineData(0, "", "doc_1=1;doc_2=2;doc_3=3;doc_4=4;doc_5=5")>
     <InlineData(1, "2", "doc_p1-2=1,2;doc_p3-4=3,4;doc_p5-6=5")>
-    <InlineData(2, "2", "doc_p1-3=1,2,3;doc_p4-6=4,5")>
+    <InlineData(2, "3", "doc_p1-2=1,2;doc_p3-4=3,4;doc_p5-6=5")>
     <InlineData(3, "1-3,5", "doc_p1=1,2,3,5")>
     Public Sub Split_EachMode_WritesItsFiles(mode As Integer, value As String, expected As String)
         Dim d = NewDir(), outDir = NewDir()
@@ -210,6 +210,27 @@ Public Class SplitTests
             f.btnSplit.PerformClick()
             Assert.Equal(expected, Outputs(outDir))
             Assert.Equal(1, node.GetValue(2))
+        End Using
+    End Sub
+
+    <Fact> Public Sub ComingBackToAFile_ShowsAndKeepsItsSetting()
+        Using f = Shown()
+            f.ucSplitList.Add("/x/a.pdf")
+            f.ucSplitList.Add("/x/b.pdf")
+            Dim a = f.ucSplitList.tlSplit.Nodes(0), b = f.ucSplitList.tlSplit.Nodes(1)
+            f.chkCustom.Checked = True
+            f.txtRange.Text = "1-2"
+            f.txtRange.PressButton(f.txtRange.Properties.Buttons(0))
+            f.ucSplitList.tlSplit.FocusedNode = b
+            f.chkEveyPage.Checked = True
+            f.txtPages.Text = "2"
+            f.ucSplitList.tlSplit.FocusedNode = a
+            Assert.Equal({"1-2"}, f.lstPagesSplit.Items.Cast(Of String)())
+            Assert.True(f.txtRange.Enabled)
+            f.ucSplitList.tlSplit.FocusedNode = b
+            Assert.Equal("2", f.txtPages.Text)
+            Assert.True(f.txtPages.Enabled)
+            Assert.Equal({"3|1-2", "1|2"}, {a.GetValue(4), b.GetValue(4)})
         End Using
     End Sub
 

@@ -73,12 +73,12 @@ Partial Public Class frmMain
                         Try
                             Dim tmp() As String = GetSettings(node).Split("|")
                             Dim total As Integer = Integer.Parse(tmp(1).Trim)
-                            ' Pages per part for a worked case: 10 pages in 3 parts gives 3.33,
-                            ' which CInt turns into 3; since that differs, each part gets 4 pages,
-                            ' giving p1-4, p5-8 and p9-12. A part count of 0 makes CInt throw, and
-                            ' the file is marked as an error.
+                            ' Pages per part, rounded up: 10 pages in 3 parts gives 3.33, so each
+                            ' part gets 4 pages, giving p1-4, p5-8 and p9-12 (the last with pages 9
+                            ' and 10). A part count of 0 makes CInt throw, and the file is marked as
+                            ' an error.
                             Dim result As Single = CSng(PdfClass.NumberOfPages(strPath, strPassword) / total)
-                            If CInt(result) <> result Then result = CInt(result) + 1
+                            result = Math.Ceiling(result)
                             ' The result is 0 only when the document has no pages. Forcing it to 1
                             ' keeps the loop Step above 0.
                             If result = 0 Then result = 1

@@ -332,7 +332,9 @@ Partial Public Class frmMain
     End Sub
     ''' <summary>
     ''' Setting the check boxes and spin edits below raises their change handlers, which write back
-    ''' to the node through SetSettings unless _Loading is True.
+    ''' to the node through SetSettings unless _Loading is True, so the restore below runs with
+    ''' _Loading True; SetSettings then enables the fields of the restored mode and finds the node's
+    ''' setting unchanged.
     ''' </summary>
     Private Sub UcSplitList_NodeChanged(e As TreeListNode) Handles ucSplitList.NodeChanged
         If IsNothing(e) = True Then
@@ -362,6 +364,7 @@ Partial Public Class frmMain
             ' setting; other nodes load on click.
             If pdfSplitView.IsDocumentOpened = True Then pdfSplitView.CloseDocument()
 
+            _Loading = True
             If GetSettings(e) <> "" Then
                 If pdfSplitView.IsDocumentOpened = True Then pdfSplitView.CloseDocument()
                 pdfSplitView.LoadDocument(GetPath(e))
@@ -394,6 +397,8 @@ Partial Public Class frmMain
                 ' Nodes with no setting show Not Set.
                 chkNotSet.Checked = True
             End If
+            _Loading = False
+            SetSettings()
         End If
     End Sub
     Private Sub UcSplitList_NodeClicked(e As TreeListNode) Handles ucSplitList.NodeClicked
