@@ -366,7 +366,6 @@ Namespace DevExpress.XtraEditors
                     b.Image = eb.ImageOptions.Image
                 ElseIf eb.Caption <> "" Then
                     b.Text = eb.Caption
-                    b.Width = Math.Max(b.Width, TextRenderer.MeasureText(eb.Caption, Font).Width + 8)
                 Else
                     b.Text = GlyphText(eb.Kind)
                 End If

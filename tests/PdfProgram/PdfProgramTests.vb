@@ -160,10 +160,9 @@ Public Class StartAndListTests
             f.tlSplit.FocusedNode = f.tlSplit.Nodes(2)
             f.btnTop.PerformClick()
             Assert.Equal("cab", names())
-            f.btnUp.PerformClick()
-            Assert.Equal("acb", names())
-            f.SendToTopToolStripMenuItem.PerformClick()
             f.btnDown.PerformClick()
+            Assert.Equal("acb", names())
+            f.btnUp.PerformClick()
             Assert.Equal("cab", names())
             f.btnBottom.PerformClick()
             Assert.Equal("abc", names())
@@ -323,6 +322,9 @@ Public Class MergeTests
         Using f = Shown(1)
             f.ucMergeList.Add(MakePdf(d, "a", 4))
             f.chkCustomMerge.Checked = True
+            ' The range box leaves room to type a range beside its buttons.
+            Dim box = f.txtMergeRange.Controls.OfType(Of TextBox)().Single()
+            Assert.True(box.Width >= TextRenderer.MeasureText("1-2,4", box.Font).Width, $"text area {box.Width} px")
             f.txtMergeRange.Text = "2-3"
             f.txtMergeRange.PressButton(f.txtMergeRange.Properties.Buttons(3))
             Answer(SaveTo(output), Ok)

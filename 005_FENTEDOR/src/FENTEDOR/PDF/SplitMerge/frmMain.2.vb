@@ -198,7 +198,7 @@ Partial Public Class frmMain
     Private Sub BtnUp_Click(sender As Object, e As EventArgs) Handles btnUp.Click, SendUpToolStripMenuItem.Click
         Try
             If tlSplit.FocusedNode IsNot Nothing Then
-                tlSplit.SetNodeIndex(tlSplit.FocusedNode, tlSplit.GetNodeIndex(tlSplit.FocusedNode) + 1)
+                tlSplit.SetNodeIndex(tlSplit.FocusedNode, tlSplit.GetNodeIndex(tlSplit.FocusedNode) - 1)
             End If
         Catch ex As Exception
         End Try
@@ -207,7 +207,7 @@ Partial Public Class frmMain
     Private Sub BtnDown_Click(sender As Object, e As EventArgs) Handles btnDown.Click, MoveDownToolStripMenuItem.Click
         Try
             If tlSplit.FocusedNode IsNot Nothing Then
-                tlSplit.SetNodeIndex(tlSplit.FocusedNode, tlSplit.GetNodeIndex(tlSplit.FocusedNode) - 1)
+                tlSplit.SetNodeIndex(tlSplit.FocusedNode, tlSplit.GetNodeIndex(tlSplit.FocusedNode) + 1)
             End If
         Catch ex As Exception
         End Try
