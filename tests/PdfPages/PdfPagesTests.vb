@@ -18,6 +18,18 @@ Public Class PdfPagesTests
         Return list.tlSplit.Nodes.ToArray()
     End Function
 
+    ''' <summary>A 2-page PDF as MakePdf makes it, with a link on page 1 and the passwords given.</summary>
+    Private Shared Function Linked(dir As String, name As String, user As String, owner As String) As String
+        Dim file = MakePdf(dir, name, 2)
+        Using doc = PdfReader.Open(file, PdfDocumentOpenMode.Modify)
+            doc.Pages(0).AddWebLink(New PdfRectangle(New XRect(0, 0, 50, 50)), "http://example.org")
+            doc.SecuritySettings.UserPassword = user
+            doc.SecuritySettings.OwnerPassword = owner
+            doc.Save(file)
+        End Using
+        Return file
+    End Function
+
     <Fact> Public Sub Remove_CheckedPages2And4_LeavesPages135()
         Dim d = NewDir(), out = NewDir()
         Using f = Shown(2)
@@ -83,17 +95,38 @@ Public Class PdfPagesTests
         End Using
     End Sub
 
-    <Fact> Public Sub Protect_SavesWithPasswords_AndPermissions()
+    <Fact> Public Sub Compress_AsksAProtectedFilesPasswordOnce_AndClearEmptiesItsList()
+        Dim d = NewDir(), out = NewDir()
+        Using f = Shown(3)
+            Listed(f.ucPdfComp, MakePdf(d, "sec", 2, "pw"))
+            Listed(f.ucPdfProtect, MakePdf(d, "other", 1))
+            Dim asked = Answer(Pwd("pw"))
+            f.txtCompressSaveTo.Text = out
+            Click(f.btnCompress)
+            Assert.Single(asked)
+            Click(f.SimpleButton2)
+            Assert.False(f.IsDisposed)
+            Assert.Equal({0, 1}, {f.ucPdfComp.tlSplit.Nodes.Count, f.ucPdfProtect.tlSplit.Nodes.Count})
+        End Using
+        Assert.Equal("1,2", PagesOf(Path.Combine(out, "sec.pdf"), "pw"))
+    End Sub
+
+    ''' <summary>The input is given its user password only: PDFsharp can't open it for change.</summary>
+    <Fact> Public Sub Protect_SavesWithThePasswordsAsLabelled_AndPermissions()
         Dim d = NewDir(), out = NewDir()
         Using f = Shown(4)
-            Dim node = Listed(f.ucPdfProtect, MakePdf(d, "a", 2))(0)
+            Dim node = Listed(f.ucPdfProtect, Linked(d, "a", "u0", "o0"))(0)
+            node.SetValue(7, "u0")
             f.txtProtectSaveTo.Text = out
-            f.txtOwnerPass.Text = "own"
-            f.txtUserPass.Text = "usr"
+            Dim box = Function(label As String) f.LayoutControlGroup20.Items.OfType(Of DevExpress.XtraLayout.LayoutControlItem)().Single(Function(i) i.Text = label).Control
+            box("Owner &Password :").Text = "own"
+            box("User Pass&word :").Text = "usr"
             f.chkPrint.Checked = True
             f.chkCopy.Checked = False
             Click(f.btnProtect)
             Assert.Equal(1, node.GetValue(2))
+            Click(f.SimpleButton6)
+            Assert.Equal(0, f.ucPdfProtect.tlSplit.Nodes.Count)
         End Using
         Dim output = Path.Combine(out, "a.pdf")
         Assert.ThrowsAny(Of Exception)(Sub() PdfReader.Open(output, PdfDocumentOpenMode.Import))
@@ -101,34 +134,33 @@ Public Class PdfPagesTests
         Using doc = PdfReader.Open(output, "own", PdfDocumentOpenMode.Modify)
             Assert.True(doc.SecuritySettings.PermitPrint)
             Assert.False(doc.SecuritySettings.PermitExtractContent)
+            Assert.Equal(1, doc.Pages(0).Annotations.Count)
         End Using
     End Sub
 
+    ''' <summary>
+    ''' "good" is asked for and given its user password, "owner" has an owner password only and opens
+    ''' without one: both are saved open and without their link.
+    ''' </summary>
     <Fact> Public Sub Unprotect_AsksOnceForAMissingPassword_AndAWrongOneFailsOnlyItsFile()
         Dim d = NewDir(), out = NewDir()
-        ' A link on the page: the unprotected file is saved without annotations.
-        Dim good = Path.Combine(d, "good.pdf")
-        Using doc As New PdfDocument
-            doc.AddPage().AddWebLink(New PdfRectangle(New XRect(0, 0, 50, 50)), "http://example.org")
-            doc.AddPage()
-            doc.SecuritySettings.UserPassword = "pw"
-            doc.Save(good)
-        End Using
         Using f = Shown(5)
-            Dim nodes = Listed(f.ucPdfUnprotect, MakePdf(d, "bad", 1, "pw"), good, MakePdf(d, "plain", 1))
+            Dim nodes = Listed(f.ucPdfUnprotect, MakePdf(d, "bad", 1, "pw"), Linked(d, "good", "pw", "own"), Linked(d, "owner", "", "own"), MakePdf(d, "plain", 1))
             nodes(0).SetValue(7, "wrong")
             Dim asked = Answer(Pwd("pw"))
             f.txtUprotectSaveTo.Text = out
             Click(f.btnUnprotect)
             Assert.Equal(1, asked.Count)
-            Assert.Equal({2, 1, 1}, nodes.Select(Function(n) CInt(n.GetValue(2))))
+            Assert.Equal({2, 1, 1, 1}, nodes.Select(Function(n) CInt(n.GetValue(2))))
             Assert.Equal("pw", nodes(1).GetValue(7))
         End Using
         Assert.False(File.Exists(Path.Combine(out, "bad.pdf")))
-        Using doc = PdfReader.Open(Path.Combine(out, "good.pdf"), PdfDocumentOpenMode.Import)
-            Assert.Equal(2, doc.PageCount)
-            Assert.Equal(0, doc.Pages(0).Annotations.Count)
-        End Using
+        For Each name In {"good", "owner"}
+            Using doc = PdfReader.Open(Path.Combine(out, name & ".pdf"), PdfDocumentOpenMode.Modify)
+                Assert.Equal("1,2", PagesOf(Path.Combine(out, name & ".pdf")))
+                Assert.Equal(0, doc.Pages(0).Annotations.Count)
+            End Using
+        Next
     End Sub
 
 End Class

@@ -165,11 +165,15 @@ Partial Public Class frmMain
     End Function
 
     ''' <summary>
-    ''' Each of these buttons exits the whole application.
+    ''' The Close buttons of the split, page removal and unprotect pages exit the whole application.
     ''' </summary>
-    Private Sub BtnClose_Click(sender As Object, e As EventArgs) Handles btnClose.Click, SimpleButton5.Click, SimpleButton2.Click,
-        SimpleButton6.Click, SimpleButton8.Click
+    Private Sub BtnClose_Click(sender As Object, e As EventArgs) Handles btnClose.Click, SimpleButton5.Click, SimpleButton8.Click
         Windows.Forms.Application.Exit()
+    End Sub
+
+    ''' <summary>The Clear buttons of the compress and protect pages empty their page's file list.</summary>
+    Private Sub BtnClear_Click(sender As Object, e As EventArgs) Handles SimpleButton2.Click, SimpleButton6.Click
+        If sender Is SimpleButton2 Then ucPdfComp.tlSplit.Nodes.Clear() Else ucPdfProtect.tlSplit.Nodes.Clear()
     End Sub
 
     Private Sub BtnRemoveItem_Click(sender As Object, e As EventArgs) Handles btnRemoveItem.Click, RemoveToolStripMenuItem.Click

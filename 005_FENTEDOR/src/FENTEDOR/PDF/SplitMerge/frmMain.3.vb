@@ -171,6 +171,10 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub btnCompress_Click(sender As Object, e As EventArgs) Handles btnCompress.Click
+        ' The password of each protected file is asked here, as the worker below can't show a dialog.
+        For Each node As DevExpress.XtraTreeList.Nodes.TreeListNode In ucPdfComp.tlSplit.Nodes
+            ListedPassword(node)
+        Next
 
         ' The work runs on a worker task while this handler keeps pumping messages below. This
         ' keeps the wait form painting until every file is processed.

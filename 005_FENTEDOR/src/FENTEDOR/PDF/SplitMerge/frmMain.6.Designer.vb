@@ -429,13 +429,13 @@ Partial Class frmMain
         Me.LayoutControlItem66.Size = New System.Drawing.Size(320, 24) ' LayoutControlItem66 
         Me.LayoutControlItem66.TextSize = New System.Drawing.Size(0, 0) ' LayoutControlItem66 
         Me.LayoutControlItem66.TextVisible = False ' LayoutControlItem66 
-        Me.LayoutControlItem62.Control = Me.txtUserPass ' LayoutControlItem62 
+        Me.LayoutControlItem62.Control = Me.txtOwnerPass ' LayoutControlItem62 
         Me.LayoutControlItem62.Location = New System.Drawing.Point(0, 144) ' LayoutControlItem62 
         Me.LayoutControlItem62.Name = "LayoutControlItem55" ' LayoutControlItem62 
         Me.LayoutControlItem62.Size = New System.Drawing.Size(320, 24) ' LayoutControlItem62 
         Me.LayoutControlItem62.Text = "Owner &Password :" ' LayoutControlItem62 
         Me.LayoutControlItem62.TextSize = New System.Drawing.Size(85, 13) ' LayoutControlItem62 
-        Me.LayoutControlItem87.Control = Me.txtOwnerPass ' LayoutControlItem87 
+        Me.LayoutControlItem87.Control = Me.txtUserPass ' LayoutControlItem87 
         Me.LayoutControlItem87.Location = New System.Drawing.Point(0, 168) ' LayoutControlItem87 
         Me.LayoutControlItem87.Name = "LayoutControlItem10" ' LayoutControlItem87 
         Me.LayoutControlItem87.Size = New System.Drawing.Size(320, 24) ' LayoutControlItem87 

@@ -65,7 +65,7 @@ Partial Public Class frmMain
         For i As Integer = 0 To list.tlSplit.Nodes.Count - 1
             Dim node As TreeListNode = list.tlSplit.Nodes(i)
             Try
-                Using doc As PdfDocument = OpenListed(node, PdfDocumentOpenMode.Modify)
+                Using doc As PdfDocument = OpenEditable(node)
                     Dim loaded As New PdfLoadedDocument(doc)
                     RemoveAnnotations(loaded, keeppassword)
                     RemoveFormFields(loaded, keeppassword)
@@ -95,10 +95,17 @@ Partial Public Class frmMain
     End Sub
 
     ''' <summary>
-    ''' Opens the node's file with the password of column 7. A protected file with none there asks
-    ''' for it once with frmPassword and keeps the answer. A wrong or missing password throws.
+    ''' Opens the node's file with the password of ListedPassword. A wrong or missing password throws.
     ''' </summary>
     Private Function OpenListed(node As TreeListNode, mode As PdfDocumentOpenMode) As PdfDocument
+        Return PdfReader.Open(GetPath(node), ListedPassword(node), mode)
+    End Function
+
+    ''' <summary>
+    ''' The password of column 7. A protected file with none there asks for it once with frmPassword
+    ''' and keeps the answer.
+    ''' </summary>
+    Private Function ListedPassword(node As TreeListNode) As String
         Dim password As String = CStr(node.GetValue(7))
         If password = "" AndAlso PdfClass.IsPasswordProtected(GetPath(node)) Then
             Dim frmP As New frmPassword
@@ -108,7 +115,26 @@ Partial Public Class frmMain
                 password = frmP.Password
             End If
         End If
-        Return PdfReader.Open(GetPath(node), password, mode)
+        Return password
+    End Function
+
+    ''' <summary>
+    ''' Opens the node's file to be changed and saved. PDFsharp opens a file in Modify mode only with
+    ''' its owner password, so a file opened without it (one with an owner password only, or one given
+    ''' its user password) comes as a new document holding its pages with their annotations.
+    ''' </summary>
+    Private Function OpenEditable(node As TreeListNode) As PdfDocument
+        Using src As PdfDocument = OpenListed(node, PdfDocumentOpenMode.Import)
+            Try
+                Return PdfReader.Open(GetPath(node), CStr(node.GetValue(7)), PdfDocumentOpenMode.Modify)
+            Catch ex As PdfReaderException
+                Dim doc As New PdfDocument
+                For Each page As PdfPage In src.Pages
+                    doc.AddPage(page)
+                Next
+                Return doc
+            End Try
+        End Using
     End Function
 
     ''' <summary>Keeps clsHelper's compress options in step with the compress page's check boxes.</summary>
