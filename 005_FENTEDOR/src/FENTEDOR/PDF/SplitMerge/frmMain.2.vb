@@ -73,12 +73,12 @@ Partial Public Class frmMain
                         Try
                             Dim tmp() As String = GetSettings(node).Split("|")
                             Dim total As Integer = Integer.Parse(tmp(1).Trim)
-                            ' Pages per part for a worked case: 10 pages in 3 parts gives 3.33,
-                            ' which CInt turns into 3; since that differs, each part gets 4 pages,
-                            ' giving p1-4, p5-8 and p9-12. A part count of 0 makes CInt throw, and
-                            ' the file is marked as an error.
+                            ' Pages per part, rounded up: 10 pages in 3 parts gives 3.33, so each
+                            ' part gets 4 pages, giving p1-4, p5-8 and p9-12 (the last with pages 9
+                            ' and 10). A part count of 0 makes CInt throw, and the file is marked as
+                            ' an error.
                             Dim result As Single = CSng(PdfClass.NumberOfPages(strPath, strPassword) / total)
-                            If CInt(result) <> result Then result = CInt(result) + 1
+                            result = Math.Ceiling(result)
                             ' The result is 0 only when the document has no pages. Forcing it to 1
                             ' keeps the loop Step above 0.
                             If result = 0 Then result = 1
@@ -165,11 +165,15 @@ Partial Public Class frmMain
     End Function
 
     ''' <summary>
-    ''' Each of these buttons exits the whole application.
+    ''' The Close buttons of the split, page removal and unprotect pages exit the whole application.
     ''' </summary>
-    Private Sub BtnClose_Click(sender As Object, e As EventArgs) Handles btnClose.Click, SimpleButton5.Click, SimpleButton2.Click,
-        SimpleButton6.Click, SimpleButton8.Click
+    Private Sub BtnClose_Click(sender As Object, e As EventArgs) Handles btnClose.Click, SimpleButton5.Click, SimpleButton8.Click
         Windows.Forms.Application.Exit()
+    End Sub
+
+    ''' <summary>The Clear buttons of the compress and protect pages empty their page's file list.</summary>
+    Private Sub BtnClear_Click(sender As Object, e As EventArgs) Handles SimpleButton2.Click, SimpleButton6.Click
+        If sender Is SimpleButton2 Then ucPdfComp.tlSplit.Nodes.Clear() Else ucPdfProtect.tlSplit.Nodes.Clear()
     End Sub
 
     Private Sub BtnRemoveItem_Click(sender As Object, e As EventArgs) Handles btnRemoveItem.Click, RemoveToolStripMenuItem.Click
@@ -198,7 +202,7 @@ Partial Public Class frmMain
     Private Sub BtnUp_Click(sender As Object, e As EventArgs) Handles btnUp.Click, SendUpToolStripMenuItem.Click
         Try
             If tlSplit.FocusedNode IsNot Nothing Then
-                tlSplit.SetNodeIndex(tlSplit.FocusedNode, tlSplit.GetNodeIndex(tlSplit.FocusedNode) + 1)
+                tlSplit.SetNodeIndex(tlSplit.FocusedNode, tlSplit.GetNodeIndex(tlSplit.FocusedNode) - 1)
             End If
         Catch ex As Exception
         End Try
@@ -207,7 +211,7 @@ Partial Public Class frmMain
     Private Sub BtnDown_Click(sender As Object, e As EventArgs) Handles btnDown.Click, MoveDownToolStripMenuItem.Click
         Try
             If tlSplit.FocusedNode IsNot Nothing Then
-                tlSplit.SetNodeIndex(tlSplit.FocusedNode, tlSplit.GetNodeIndex(tlSplit.FocusedNode) - 1)
+                tlSplit.SetNodeIndex(tlSplit.FocusedNode, tlSplit.GetNodeIndex(tlSplit.FocusedNode) + 1)
             End If
         Catch ex As Exception
         End Try
