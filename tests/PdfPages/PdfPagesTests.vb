@@ -95,12 +95,13 @@ Public Class PdfPagesTests
         End Using
     End Sub
 
+    ''' <summary>The input is given its user password only, as for protect below.</summary>
     <Fact> Public Sub Compress_AsksAProtectedFilesPasswordOnce_AndClearEmptiesItsList()
         Dim d = NewDir(), out = NewDir()
         Using f = Shown(3)
-            Listed(f.ucPdfComp, MakePdf(d, "sec", 2, "pw"))
+            Listed(f.ucPdfComp, Linked(d, "sec", "u0", "o0"))
             Listed(f.ucPdfProtect, MakePdf(d, "other", 1))
-            Dim asked = Answer(Pwd("pw"))
+            Dim asked = Answer(Pwd("u0"))
             f.txtCompressSaveTo.Text = out
             Click(f.btnCompress)
             Assert.Single(asked)
@@ -108,7 +109,7 @@ Public Class PdfPagesTests
             Assert.False(f.IsDisposed)
             Assert.Equal({0, 1}, {f.ucPdfComp.tlSplit.Nodes.Count, f.ucPdfProtect.tlSplit.Nodes.Count})
         End Using
-        Assert.Equal("1,2", PagesOf(Path.Combine(out, "sec.pdf"), "pw"))
+        Assert.Equal("1,2", PagesOf(Path.Combine(out, "sec.pdf"), "u0"))
     End Sub
 
     ''' <summary>The input is given its user password only: PDFsharp can't open it for change.</summary>

@@ -24,7 +24,7 @@ Namespace FENTEDOR.PDF.SplitMerge
         ''' open file.
         ''' </summary>
         Public Shared Sub CompressPdf(path As String, output As String, quality As Integer, password As String)
-            Using doc As PdfDocument = PdfReader.Open(path, password, PdfDocumentOpenMode.Modify)
+            Using doc As PdfDocument = OpenEditable(path, password)
                 For Each obj As PdfObject In doc.Internals.GetAllObjects()
                     Dim dict As PdfDictionary = TryCast(obj, PdfDictionary)
                     If dict Is Nothing Then Continue For
@@ -56,6 +56,26 @@ Namespace FENTEDOR.PDF.SplitMerge
                 doc.Save(output)
             End Using
         End Sub
+
+        ''' <summary>
+        ''' Opens a file to be changed and saved. PDFsharp opens a file in Modify mode only with its
+        ''' owner password, so a file opened without it (one with an owner password only, or one given
+        ''' its user password) comes as a new document holding its pages with their annotations. A
+        ''' wrong or missing password throws.
+        ''' </summary>
+        Public Shared Function OpenEditable(path As String, password As String) As PdfDocument
+            Using src As PdfDocument = PdfReader.Open(path, password, PdfDocumentOpenMode.Import)
+                Try
+                    Return PdfReader.Open(path, password, PdfDocumentOpenMode.Modify)
+                Catch ex As PdfReaderException
+                    Dim doc As New PdfDocument
+                    For Each page As PdfPage In src.Pages
+                        doc.AddPage(page)
+                    Next
+                    Return doc
+                End Try
+            End Using
+        End Function
 
         ''' <summary>
         ''' An 8-bit DeviceRGB image, stored as JPEG or deflated without predictor, gets the JPEG of

@@ -118,23 +118,9 @@ Partial Public Class frmMain
         Return password
     End Function
 
-    ''' <summary>
-    ''' Opens the node's file to be changed and saved. PDFsharp opens a file in Modify mode only with
-    ''' its owner password, so a file opened without it (one with an owner password only, or one given
-    ''' its user password) comes as a new document holding its pages with their annotations.
-    ''' </summary>
+    ''' <summary>Opens the node's file to be changed and saved, with the password of ListedPassword.</summary>
     Private Function OpenEditable(node As TreeListNode) As PdfDocument
-        Using src As PdfDocument = OpenListed(node, PdfDocumentOpenMode.Import)
-            Try
-                Return PdfReader.Open(GetPath(node), CStr(node.GetValue(7)), PdfDocumentOpenMode.Modify)
-            Catch ex As PdfReaderException
-                Dim doc As New PdfDocument
-                For Each page As PdfPage In src.Pages
-                    doc.AddPage(page)
-                Next
-                Return doc
-            End Try
-        End Using
+        Return clsHelper.OpenEditable(GetPath(node), ListedPassword(node))
     End Function
 
     ''' <summary>Keeps clsHelper's compress options in step with the compress page's check boxes.</summary>
