@@ -64,17 +64,17 @@ Namespace FENTEDOR.PDF.SplitMerge
         ''' wrong or missing password throws.
         ''' </summary>
         Public Shared Function OpenEditable(path As String, password As String) As PdfDocument
-            Using src As PdfDocument = PdfReader.Open(path, password, PdfDocumentOpenMode.Import)
-                Try
-                    Return PdfReader.Open(path, password, PdfDocumentOpenMode.Modify)
-                Catch ex As PdfReaderException
+            Try
+                Return PdfReader.Open(path, password, PdfDocumentOpenMode.Modify)
+            Catch ex As PdfReaderException
+                Using src As PdfDocument = PdfReader.Open(path, password, PdfDocumentOpenMode.Import)
                     Dim doc As New PdfDocument
                     For Each page As PdfPage In src.Pages
                         doc.AddPage(page)
                     Next
                     Return doc
-                End Try
-            End Using
+                End Using
+            End Try
         End Function
 
         ''' <summary>
