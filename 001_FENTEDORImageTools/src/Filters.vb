@@ -24,6 +24,7 @@ Public Class Filters
              New Rectangle(0, 0, image.Width, image.Height),
              0, 0, image.Width, image.Height, GraphicsUnit.Pixel, ia)
         End Using
+        ia.Dispose()
 
         Return bmpimage
     End Function
@@ -49,6 +50,7 @@ Public Class Filters
              New Rectangle(0, 0, image.Width, image.Height),
              0, 0, image.Width, image.Height, GraphicsUnit.Pixel, ia)
         End Using
+        ia.Dispose()
 
         Return bmpimage
     End Function
@@ -171,13 +173,17 @@ Public Class Filters
         ia.SetColorMatrix(colorMatrix)
         Dim g As Graphics = Graphics.FromImage(bmp)
         g.DrawImage(b, New Rectangle(0, 0, b.Width, b.Height), 0, 0, b.Width, b.Height, GraphicsUnit.Pixel, ia)
+        g.Dispose()
+        ia.Dispose()
         Return bmp
     End Function
 
     Public Shared Function ColorOverlay(_img As Image, _Color As Color) As Image
         ' The silhouette step sets RGB to 0, and the offset from black then adds _Color. An opaque
         ' pixel therefore becomes exactly _Color, and alpha stays from the source.
-        Return ColorOverlay_(Overlay_(_img, _Color), Color.Black, _Color)
+        Using silhouette = Overlay_(_img, _Color)
+            Return ColorOverlay_(silhouette, Color.Black, _Color)
+        End Using
     End Function
 
     ''' <summary>
@@ -239,6 +245,8 @@ Public Class Filters
         Dim g As Graphics = Graphics.FromImage(bmpImage)
         g.CompositingMode = Drawing2D.CompositingMode.SourceCopy
         g.DrawImage(bmpImage, srcRect, srcRect.X, srcRect.Y, srcRect.Width, srcRect.Height, GraphicsUnit.Pixel, imgAttribute)
+        g.Dispose()
+        imgAttribute.Dispose()
         Return bmpImage
     End Function
 
@@ -268,6 +276,8 @@ Public Class Filters
         Dim srcRect As New Rectangle(0, 0, bmpImage.Width, bmpImage.Height)
         Dim g As Graphics = Graphics.FromImage(bmpImage)
         g.DrawImage(bmpImage, srcRect, srcRect.X, srcRect.Y, srcRect.Width, srcRect.Height, GraphicsUnit.Pixel, imgAttribute)
+        g.Dispose()
+        imgAttribute.Dispose()
         Return bmpImage
     End Function
 
@@ -345,6 +355,7 @@ Public Class Filters
                 End If
             Next j
         Next i
+        bmpTemp.Dispose()
         Return bmpImage
     End Function
 
@@ -374,6 +385,7 @@ Public Class Filters
             myg.DrawImage(_bImg, New Rectangle(0, 0, _bImg.Width, _bImg.Height),
             New Rectangle(0, 0, _bImg.Width, _bImg.Height),
             GraphicsUnit.Pixel)
+            sb.Dispose()
             myg.Dispose()
             myg = Nothing
             Return bmp

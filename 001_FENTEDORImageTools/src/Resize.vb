@@ -19,10 +19,9 @@ Public Class Resize
             Dim percentWidth As Single = CType(size.Width, Single) / CType(originalWidth, Single)
             Dim percentHeight As Single = CType(size.Height, Single) / CType(originalHeight, Single)
             Dim percent As Single = If(percentHeight < percentWidth, percentHeight, percentWidth)
-            ' A very thin image can round to 0 here. For example, 1000×1 into 10×10 gives a height
-            ' of 0, and New Bitmap then throws.
-            newWidth = CType(originalWidth * percent, Integer)
-            newHeight = CType(originalHeight * percent, Integer)
+            ' A very thin image keeps at least one pixel. For example, 1000×1 into 10×10 gives 10×1.
+            newWidth = Math.Max(1, CType(originalWidth * percent, Integer))
+            newHeight = Math.Max(1, CType(originalHeight * percent, Integer))
         Else
             newWidth = size.Width
             newHeight = size.Height
@@ -47,8 +46,8 @@ Public Class Resize
             Dim percentWidth As Single = CType(size.Width, Single) / CType(originalWidth, Single)
             Dim percentHeight As Single = CType(size.Height, Single) / CType(originalHeight, Single)
             Dim percent As Single = If(percentHeight < percentWidth, percentHeight, percentWidth)
-            newWidth = CType(originalWidth * percent, Integer)
-            newHeight = CType(originalHeight * percent, Integer)
+            newWidth = Math.Max(1, CType(originalWidth * percent, Integer))
+            newHeight = Math.Max(1, CType(originalHeight * percent, Integer))
         Else
             ' CInt rounds the fractional size to the nearest integer.
             newWidth = CInt(size.Width)
@@ -79,8 +78,8 @@ Public Class Resize
             Dim percentWidth As Single = CType(size.Width, Single) / CType(originalWidth, Single)
             Dim percentHeight As Single = CType(size.Height, Single) / CType(originalHeight, Single)
             Dim percent As Single = If(percentHeight < percentWidth, percentHeight, percentWidth)
-            newWidth = CType(originalWidth * percent, Integer)
-            newHeight = CType(originalHeight * percent, Integer)
+            newWidth = Math.Max(1, CType(originalWidth * percent, Integer))
+            newHeight = Math.Max(1, CType(originalHeight * percent, Integer))
         Else
             newWidth = size.Width
             newHeight = size.Height
@@ -109,6 +108,7 @@ Public Class Resize
                             New RectangleF(CSng(vv), 0, _SvgFile.Width, _SvgFile.Height),
                             New RectangleF(0, 0, _SvgFile.Width, _SvgFile.Height),
                             GraphicsUnit.Pixel)
+            k.Dispose()
             _SvgFile = j
         ElseIf _SvgFile.Width > _SvgFile.Height Then
             Dim j As New Bitmap(_SvgFile.Width, _SvgFile.Width)
@@ -118,6 +118,7 @@ Public Class Resize
                             New RectangleF(0, CSng(vv), _SvgFile.Width, _SvgFile.Height),
                             New RectangleF(0, 0, _SvgFile.Width, _SvgFile.Height),
                             GraphicsUnit.Pixel)
+            k.Dispose()
             _SvgFile = j
         End If
 
@@ -138,6 +139,7 @@ Public Class Resize
                             New RectangleF(CSng(vv), 0, _SvgFile.Width, _SvgFile.Height),
                             New RectangleF(0, 0, _SvgFile.Width, _SvgFile.Height),
                             GraphicsUnit.Pixel)
+            k.Dispose()
             _SvgFile = j
         ElseIf _SvgFile.Width > _SvgFile.Height Then
             Dim j As New Bitmap(_SvgFile.Width, _SvgFile.Width)
@@ -147,6 +149,7 @@ Public Class Resize
                             New RectangleF(0, CSng(vv), _SvgFile.Width, _SvgFile.Height),
                             New RectangleF(0, 0, _SvgFile.Width, _SvgFile.Height),
                             GraphicsUnit.Pixel)
+            k.Dispose()
             _SvgFile = j
         End If
 
@@ -179,13 +182,16 @@ Public Class Resize
         Try
             Dim img As Image
 
-            Dim strmImg As New System.IO.MemoryStream(_img)
+            Using strmImg As New System.IO.MemoryStream(_img)
 
-            ' validateImageData False skips full validation, so only enough of the data is parsed
-            ' to read the size.
-            img = Image.FromStream(strmImg, False, False)
+                ' validateImageData False skips full validation, so only enough of the data is parsed
+                ' to read the size.
+                img = Image.FromStream(strmImg, False, False)
 
-            Return img.Size
+                Using img
+                    Return img.Size
+                End Using
+            End Using
         Catch ex As Exception
             ' Nothing for a Size yields 0×0, so callers must treat Size.Empty as failure.
             Return Nothing
@@ -199,11 +205,14 @@ Public Class Resize
 
             Dim b As Byte() = FileIO.FileSystem.ReadAllBytes(_ImgPath)
 
-            Dim strmImg As New System.IO.MemoryStream(b)
+            Using strmImg As New System.IO.MemoryStream(b)
 
-            img = Image.FromStream(strmImg, False, False)
+                img = Image.FromStream(strmImg, False, False)
 
-            Return img.Size
+                Using img
+                    Return img.Size
+                End Using
+            End Using
         Catch ex As Exception
             Return Nothing
         End Try

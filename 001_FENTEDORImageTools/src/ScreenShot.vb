@@ -74,6 +74,7 @@ Public Class ScreenShot
         Dim bmpScreen As New Bitmap(Screen.PrimaryScreen.Bounds.Width, Screen.PrimaryScreen.Bounds.Height)
         Dim graphicObj As Graphics = Graphics.FromImage(bmpScreen)
         graphicObj.CopyFromScreen(New Point(0, 0), New Point(0, 0), bmpScreen.Size)
+        graphicObj.Dispose()
 
         Return bmpScreen
     End Function

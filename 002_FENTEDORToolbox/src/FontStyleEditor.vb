@@ -57,9 +57,6 @@ Public Class FontStyleEditor
             ' No flags selected means Regular.
             FontStyle = FontStyle.Regular
         End If
-
-        ' The setter above has already raised this event, so each call notifies handlers twice.
-        RaiseEvent FontStyleChanged(Me, New EventArgs)
     End Sub
 
     Public Event FontStyleChanged(sender As Object, e As EventArgs)

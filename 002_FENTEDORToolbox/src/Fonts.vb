@@ -6,12 +6,13 @@ Public Module Fonts
     ''' Lists family names only, read afresh on each call from the fonts installed now.
     ''' </summary>
     Public Function GetInstalledFonts() As Collection(Of String)
-        Dim installedFontsCollection As New InstalledFontCollection()
         Dim fontNames As New Collection(Of String)
 
-        For Each family As FontFamily In installedFontsCollection.Families
-            fontNames.Add(family.Name)
-        Next
+        Using installedFontsCollection As New InstalledFontCollection()
+            For Each family As FontFamily In installedFontsCollection.Families
+                fontNames.Add(family.Name)
+            Next
+        End Using
 
         Return fontNames
     End Function

@@ -82,7 +82,7 @@ Public Class HotKey
     ''' <summary>
     ''' Returns the String value of this Hotkey
     ''' </summary>
-    Overloads Function ToString() As String
+    Overrides Function ToString() As String
         ' Parts are joined in the fixed order Win, Alt, Ctrl, Shift, then the key. For example,
         ' Win+Ctrl with A gives "Win + Ctrl + A", and an empty HotKey gives "None". Any failure
         ' returns an empty string.

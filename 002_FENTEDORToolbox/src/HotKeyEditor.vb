@@ -87,7 +87,7 @@ Public Class HotKeyEditor
         ' Cleared before each popup so CloseUp can tell whether the user changed anything this
         ' time.
         hkSelector.Modified = False
-        ' Prepared from a copy, because the selector's Reset takes the prepared key as its own.
+        ' Prepared from a copy of the stored key.
         hkSelector.Prepare(New HotKey(mSelectedKey.Win, mSelectedKey.Shift, mSelectedKey.Ctrl, mSelectedKey.Alt, mSelectedKey.KeyCode))
     End Sub
 

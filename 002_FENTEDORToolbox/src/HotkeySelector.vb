@@ -166,12 +166,12 @@ Class HotkeySelector
     End Sub
 
     ''' <summary>
-    ''' Hotkey becomes the same object as the key given to Prepare, so box changes made after this
-    ''' write into that object. The Checked and EditValue assignments fire the change handlers,
-    ''' which copy the values back into it.
+    ''' Hotkey becomes a copy of the key given to Prepare, so box changes made after this leave
+    ''' that key as it is. The Checked and EditValue assignments fire the change handlers, which
+    ''' copy the values back into the copy.
     ''' </summary>
     Public Sub Reset()
-        _Hotkey = _OldKey
+        _Hotkey = New HotKey(_OldKey.Win, _OldKey.Shift, _OldKey.Ctrl, _OldKey.Alt, _OldKey.KeyCode)
 
         chkAlt.Checked = Me.Hotkey.Alt
         chkShift.Checked = Me.Hotkey.Shift

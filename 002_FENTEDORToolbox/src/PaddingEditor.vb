@@ -45,7 +45,6 @@ Public Class PaddingEditor
 
     Private Sub txtShortcut_CloseUp(sender As Object, e As DevExpress.XtraEditors.Controls.CloseUpEventArgs) Handles Me.CloseUp
         ObjectPadding = hkSelector.ObjectPadding
-        RaiseEvent ObjectPaddingChanged(Me, New EventArgs())
     End Sub
 
     ''' <summary>

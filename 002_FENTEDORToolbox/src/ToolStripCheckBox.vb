@@ -44,10 +44,9 @@ Public Class ToolStripCheckBox
         Set(ByVal value As Boolean)
             _Checked = value
             If _Object IsNot Nothing Then
-                ' Only a real change is pushed to the box and reported.
+                ' Only a real change is pushed to the box, whose handler reports it.
                 If _Object.Checked <> _Checked Then
                     _Object.Checked = _Checked
-                    RaiseEvent CheckChanged(_Object, New EventArgs)
                 End If
             End If
         End Set

@@ -69,10 +69,9 @@ Public Class ToolStripNumberEdit
             ' value lies outside MinValue..MaxValue.
             _Value = value
             If _Object IsNot Nothing Then
-                ' Only a value that differs from the editor is written and reported.
+                ' Only a value that differs from the editor is written; its handler reports it.
                 If _Object.Value <> _Value Then
                     _Object.Value = CDec(_Value)
-                    RaiseEvent ValueChanged(_Object, New EventArgs)
                 End If
             End If
         End Set

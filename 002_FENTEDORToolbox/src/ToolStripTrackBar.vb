@@ -46,10 +46,9 @@ Public Class ToolStripTrackBar
             value = Math.Min(Math.Max(value, MinValue), MaxValue)
             _Value = value
             If _Object IsNot Nothing Then
-                ' Only a value that differs from the slider is written and reported.
+                ' Only a value that differs from the slider is written; its handler reports it.
                 If _Object.Value <> _Value Then
                     _Object.Value = _Value
-                    RaiseEvent ValueChanged(_Object, New EventArgs)
                 End If
             End If
         End Set

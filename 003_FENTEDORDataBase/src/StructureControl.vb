@@ -18,10 +18,10 @@ Public Module StructureControl
             tbl = New DataTable With {.TableName = tbl.TableName}
             ' The table needs an ID column. Without one the query fails and the table is reported
             ' as missing.
-            Dim da = New SQLiteDataAdapter("Select * From " & tbl.TableName & " Where ID=-1", DB_Connection)
+            Using da = New SQLiteDataAdapter("Select * From " & tbl.TableName & " Where ID=-1", DB_Connection)
 
-            da.Fill(tbl)
-            da.Dispose()
+                da.Fill(tbl)
+            End Using
             tbl.Dispose()
 
             Return True
@@ -37,11 +37,11 @@ Public Module StructureControl
         ' Any exception, such as a bad name or an unusable connection, gives False.
         Try
             Dim sql = String.Format("Select * From {0} Where ID=-1", tbl)
-            Dim da = New SQLiteDataAdapter(sql, DB_Connection)
-            Dim tb As DataTable = New DataTable
-            da.Fill(tb)
-            da.Dispose()
-            tb.Dispose()
+            Using da = New SQLiteDataAdapter(sql, DB_Connection)
+                Dim tb As DataTable = New DataTable
+                da.Fill(tb)
+                tb.Dispose()
+            End Using
 
             Return True
         Catch ex As Exception

@@ -46,8 +46,12 @@ Public Module Transactions
             Return True
         Catch ex As Exception
             ' After a failed commit, roll back so no pending transaction stays on the connection.
-            Transaction.Rollback()
-            Transaction.Dispose()
+            ' Without a begun transaction there is nothing to roll back.
+            If Transaction IsNot Nothing Then
+                Transaction.Rollback()
+                Transaction.Dispose()
+                Transaction = Nothing
+            End If
             Return False
         End Try
     End Function

@@ -120,56 +120,61 @@ Public Class frmMain
 
     Private Sub btnUnInstall_Click(sender As Object, e As EventArgs) Handles btnUnInstall.Click
 
-        Dim serverPathArr As String = My.Computer.FileSystem.ReadAllText(My.Application.Info.DirectoryPath & "\server.dll")
-        Dim serverPath As String = My.Application.Info.DirectoryPath & "\" & serverPathArr
-
-        If Environment.Is64BitOperatingSystem = False Then
-
-            Dim proc As New Process
-
-            Process.Start(My.Application.Info.DirectoryPath & "\uninstall.bat")
-
-            pbImage_5.Image = My.Resources.Ok_16px
-
-            Exit Sub
-        End If
-
-        Dim servers = ServerManagerApi.LoadServers(serverPath)
-
-
         Try
-            ' Uninstall reverses the install order, unregistering before uninstalling. Icons 5 to
-            ' 8 are the bottom row.
-            ServerRegistrationManager.UnregisterServer(servers(0).Server, RegistrationType.OS32Bit)
-            CheckIfRegisterOrUnregisterRequiresExplorerRestart(servers(0).Server)
-            pbImage_5.Image = My.Resources.Ok_16px
+            Dim serverPathArr As String = My.Computer.FileSystem.ReadAllText(My.Application.Info.DirectoryPath & "\server.dll")
+            Dim serverPath As String = My.Application.Info.DirectoryPath & "\" & serverPathArr
+
+            If Environment.Is64BitOperatingSystem = False Then
+
+                Dim proc As New Process
+
+                Process.Start(My.Application.Info.DirectoryPath & "\uninstall.bat")
+
+                pbImage_5.Image = My.Resources.Ok_16px
+
+                Exit Sub
+            End If
+
+            Dim servers = ServerManagerApi.LoadServers(serverPath)
+
+
+            Try
+                ' Uninstall reverses the install order, unregistering before uninstalling. Icons 5 to
+                ' 8 are the bottom row.
+                ServerRegistrationManager.UnregisterServer(servers(0).Server, RegistrationType.OS32Bit)
+                CheckIfRegisterOrUnregisterRequiresExplorerRestart(servers(0).Server)
+                pbImage_5.Image = My.Resources.Ok_16px
+
+            Catch ex As Exception
+                pbImage_5.Image = My.Resources.Cancel_16px
+            End Try
+
+            Try
+                ServerRegistrationManager.UninstallServer(servers(0).Server, RegistrationType.OS32Bit)
+                pbImage_6.Image = My.Resources.Ok_16px
+            Catch ex As Exception
+                pbImage_6.Image = My.Resources.Cancel_16px
+            End Try
+
+            Try
+                'For 64-bit shells there is also the 64-bit reg part
+                ServerRegistrationManager.UnregisterServer(servers(0).Server, RegistrationType.OS64Bit)
+                CheckIfRegisterOrUnregisterRequiresExplorerRestart(servers(0).Server)
+                pbImage_7.Image = My.Resources.Ok_16px
+
+            Catch ex As Exception
+                pbImage_7.Image = My.Resources.Cancel_16px
+            End Try
+
+            Try
+                ServerRegistrationManager.UninstallServer(servers(0).Server, RegistrationType.OS64Bit)
+                pbImage_8.Image = My.Resources.Ok_16px
+            Catch ex As Exception
+                pbImage_8.Image = My.Resources.Cancel_16px
+            End Try
 
         Catch ex As Exception
-            pbImage_5.Image = My.Resources.Cancel_16px
-        End Try
-
-        Try
-            ServerRegistrationManager.UninstallServer(servers(0).Server, RegistrationType.OS32Bit)
-            pbImage_6.Image = My.Resources.Ok_16px
-        Catch ex As Exception
-            pbImage_6.Image = My.Resources.Cancel_16px
-        End Try
-
-        Try
-            'For 64-bit shells there is also the 64-bit reg part
-            ServerRegistrationManager.UnregisterServer(servers(0).Server, RegistrationType.OS64Bit)
-            CheckIfRegisterOrUnregisterRequiresExplorerRestart(servers(0).Server)
-            pbImage_7.Image = My.Resources.Ok_16px
-
-        Catch ex As Exception
-            pbImage_7.Image = My.Resources.Cancel_16px
-        End Try
-
-        Try
-            ServerRegistrationManager.UninstallServer(servers(0).Server, RegistrationType.OS64Bit)
-            pbImage_8.Image = My.Resources.Ok_16px
-        Catch ex As Exception
-            pbImage_8.Image = My.Resources.Cancel_16px
+            ' As in install, a missing name file or server ends the steps with the icons unchanged.
         End Try
 
     End Sub

@@ -219,7 +219,7 @@ Public Class EditorTests
         ed.SetFontStyle(True, False, True, False)
         Assert.Equal(FontStyle.Bold Or FontStyle.Underline, ed.FontStyle)
         Assert.Equal("Bold, Underline", ed.Text)
-        Assert.Equal(2, changes)
+        Assert.Equal(1, changes)
 
         ed.ShowPopup()
         Dim sel = ed.Properties.PopupControl.Controls(0)
@@ -229,7 +229,7 @@ Public Class EditorTests
         italic.Select()
         GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(italic, {EventArgs.Empty})
         Assert.Equal(FontStyle.Bold Or FontStyle.Underline Or FontStyle.Italic, ed.FontStyle)
-        Assert.Equal(3, changes)
+        Assert.Equal(2, changes)
         Click(sel, "btnRegular")
         Assert.False(ed.IsPopupOpen)
         Assert.Equal(FontStyle.Regular, ed.FontStyle)
@@ -406,8 +406,18 @@ Public Class ValueTests
         hsl.S = 50
         hsl.L = 25
         Assert.Equal((0.5, 0.25), (hsl.S, hsl.L))
+        hsl.S = 150
+        hsl.L = -5
+        Assert.Equal((1.0, 0.0), (hsl.S, hsl.L))
         Assert.Equal("255,165,0", rgbOf(New HSL(Color.Orange).ToRGB()))
         Assert.Equal("255,165,0", rgbOf(New HSL("#FFA500").ToRGB()))
+    End Sub
+
+    <Fact> Public Sub OutOfRange_ClampedToRgb_Hue360IsRed()
+        Dim rgbOf = Function(c As RGB) String.Format("{0},{1},{2}", c.Red, c.Green, c.Blue)
+        Assert.Equal("255,0,0", rgbOf(New HSB(360, 1, 1).ToRGB()))
+        Assert.Equal("255,164,255", rgbOf(New YUV(1, 0, 0.615).ToRGB()))
+        Assert.Equal("200,0,255", rgbOf(New CIELab(50, 100, -100).ToRGB()))
     End Sub
 
     <Fact> Public Sub RgbAndYuv_AsDictionaryKeys()

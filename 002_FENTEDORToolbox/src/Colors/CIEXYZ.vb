@@ -79,7 +79,7 @@ Namespace Colors
 		Public Function ToColor() As Color
 			Dim c(2) As Double
 			' Converts XYZ to linear sRGB. Inputs outside the sRGB gamut give channels below 0 or
-			' above 1.
+			' above 1, which are clamped to 0 to 1 after companding.
 			c(0) = X * 3.241 - Y * 1.5374 - Z * 0.4986
 			c(1) = -X * 0.9692 + Y * 1.876 + Z * 0.0416
 			c(2) = X * 0.0556 - Y * 0.204 + Z * 1.057
@@ -91,11 +91,12 @@ Namespace Colors
 				Else
 					c(i) = 1.055 * c(i) ^ (1 / 2.4) - 0.055
 				End If
+				c(i) = Math.Min(1, Math.Max(0, c(i)))
 				i += 1
 			End While
 			' Each channel is scaled to 255, rounded to two decimals through a string, then
-			' rounded to Integer. Color.FromArgb accepts only 0 to 255 per channel and throws
-			' ArgumentException otherwise. X=Y=Z=0 gives black.
+			' rounded to Integer, always within the 0 to 255 that Color.FromArgb accepts. X=Y=Z=0
+			' gives black.
 			Return Color.FromArgb(Double.Parse(String.Format("{0:0.00}", c(0) * 255)), Double.Parse(String.Format("{0:0.00}", c(1) * 255)), Double.Parse(String.Format("{0:0.00}", c(2) * 255)))
 		End Function
 

@@ -112,8 +112,9 @@ Namespace Colors
                 b = Brightness
             Else
                 ' The hue picks one of six 60-degree sectors, where i is the sector and f the
-                ' position within it. For example, hue 90 gives H 1.5, i 1 and f 0.5.
-                Dim H As Double = Hue / 60
+                ' position within it. For example, hue 90 gives H 1.5, i 1 and f 0.5. Hue 360 is
+                ' the same as 0.
+                Dim H As Double = (Hue Mod 360) / 60
                 Dim i As Integer = Math.Floor(H)
                 Dim f As Double = H - i
 

@@ -33,12 +33,14 @@ Namespace Colors
 
 #Region "Operators"
         Public Shared Operator =(item1 As HSL, item2 As HSL) As Boolean
+            If item1 Is Nothing OrElse item2 Is Nothing Then Return item1 Is item2
             Return item1.Hue = item2.Hue AndAlso
                    item1.Saturation = item2.Saturation AndAlso
                    item1.Luminance = item2.Luminance
         End Operator
 
         Public Shared Operator <>(item1 As HSL, item2 As HSL) As Boolean
+            If item1 Is Nothing OrElse item2 Is Nothing Then Return item1 IsNot item2
             Return item1.Hue <> item2.Hue OrElse
                    item1.Saturation <> item2.Saturation OrElse
                    item1.Luminance <> item2.Luminance
@@ -105,9 +107,9 @@ Namespace Colors
             End Get
             Set(value As Double)
                 If value < 1 Then
-                    _Saturation = value
+                    Saturation = value
                 Else
-                    _Saturation = value / 100
+                    Saturation = value / 100
                 End If
             End Set
         End Property
@@ -132,9 +134,9 @@ Namespace Colors
             End Get
             Set(value As Double)
                 If value < 1 Then
-                    _Luminance = value
+                    Luminance = value
                 Else
-                    _Luminance = value / 100
+                    Luminance = value / 100
                 End If
             End Set
         End Property

@@ -89,12 +89,11 @@ Public Class YUV
     ''' Returns a color equivalent of the YUV model.
     ''' </summary>
     Public Function ToColor() As System.Drawing.Color
-        ' Assigning to Integer rounds to the nearest even value. FromArgb throws ArgumentException
-        ' if any channel falls outside 0 to 255. For example, Y = 1 with V = 0.615 gives red of
-        ' about 434.
-        Dim r As Integer = (Me.Y + (1.1398373983739838 * Me.V)) * 255
-        Dim g As Integer = (Me.Y - (0.39465170435897035 * Me.U) - (0.5805986066674976 * Me.V)) * 255
-        Dim b As Integer = (Me.Y + (2.032110091743119 * Me.U)) * 255
+        ' Assigning to Integer rounds to the nearest even value. A channel outside 0 to 255 is
+        ' clamped, so Y = 1 with V = 0.615 (red of about 434) gives red 255.
+        Dim r As Integer = Math.Min(255, Math.Max(0, (Me.Y + (1.1398373983739838 * Me.V)) * 255))
+        Dim g As Integer = Math.Min(255, Math.Max(0, (Me.Y - (0.39465170435897035 * Me.U) - (0.5805986066674976 * Me.V)) * 255))
+        Dim b As Integer = Math.Min(255, Math.Max(0, (Me.Y + (2.032110091743119 * Me.U)) * 255))
 
         Return System.Drawing.Color.FromArgb(r, g, b)
     End Function

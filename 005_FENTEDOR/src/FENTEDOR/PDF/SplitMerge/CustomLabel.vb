@@ -21,15 +21,16 @@ Public Class CustomLabel
                 strWidth = 0
             End If
 
-            Dim sf As New StringFormat
-            With sf
-                .Alignment = StringAlignment.Near
-                .LineAlignment = StringAlignment.Center
-            End With
+            Using sf As New StringFormat, brush As New SolidBrush(ForeColor), pen As New Pen(ForeColor, 2)
+                With sf
+                    .Alignment = StringAlignment.Near
+                    .LineAlignment = StringAlignment.Center
+                End With
 
-            .DrawString(Text, Me.Font, New SolidBrush(ForeColor), New Rectangle(0, 0, Me.Width, Me.Height), sf)
-            ' CInt rounds half to even, so a height of 25 gives 12.5 and draws at row 12.
-            .DrawLine(New Pen(ForeColor, 2), New Point(strWidth, CInt(Me.Height / 2)), New Point(Me.Width, CInt(Me.Height / 2)))
+                .DrawString(Text, Me.Font, brush, New Rectangle(0, 0, Me.Width, Me.Height), sf)
+                ' CInt rounds half to even, so a height of 25 gives 12.5 and draws at row 12.
+                .DrawLine(pen, New Point(strWidth, CInt(Me.Height / 2)), New Point(Me.Width, CInt(Me.Height / 2)))
+            End Using
         End With
 
     End Sub

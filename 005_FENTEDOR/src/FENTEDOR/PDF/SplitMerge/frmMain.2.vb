@@ -141,7 +141,7 @@ Partial Public Class frmMain
                 If arr(i).Trim.Contains("-") Then
                     Dim p() As String = arr(i).Trim.Split(CChar("-"))
                     Dim lower As Integer = Integer.Parse(p(0).Trim)
-                    Dim upper As Integer = CInt(IIf(p(1).Trim <> "", Integer.Parse(p(1).Trim), Integer.Parse(p(0).Trim)))
+                    Dim upper As Integer = If(p(1).Trim <> "", Integer.Parse(p(1).Trim), Integer.Parse(p(0).Trim))
                     For x As Integer = lower To upper
                         lst.Add(CStr(x))
                     Next
@@ -152,7 +152,7 @@ Partial Public Class frmMain
         ElseIf e.Contains("-") Then
             Dim p() As String = e.Trim.Split(CChar("-"))
             Dim lower As Integer = Integer.Parse(p(0).Trim)
-            Dim upper As Integer = CInt(IIf(p(1).Trim <> "", Integer.Parse(p(1).Trim), Integer.Parse(p(0).Trim)))
+            Dim upper As Integer = If(p(1).Trim <> "", Integer.Parse(p(1).Trim), Integer.Parse(p(0).Trim))
             For x As Integer = lower To upper
                 lst.Add(CStr(x))
             Next

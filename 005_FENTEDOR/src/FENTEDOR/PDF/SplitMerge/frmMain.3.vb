@@ -105,6 +105,7 @@ Partial Public Class frmMain
             Catch ex As Exception
 
             Finally
+                If pdfRemover.IsDocumentOpened Then pdfRemover.CloseDocument()
                 SplashScreenManager1.CloseWaitForm()
             End Try
         Else
@@ -180,6 +181,8 @@ Partial Public Class frmMain
         ' keeps the wait form painting until every file is processed.
         SplashScreenManager1.ShowWaitForm()
         Dim isOK As Boolean = False
+        ' The folder and quality are read here, on the form's thread, for the worker to use.
+        Dim saveTo As String = txtCompressSaveTo.Text, quality = Me.txtImageQuality.Value
         Task.Run(Async Function()
                      Try
                          Dim gs As Object = Await Task.Run(Function()
@@ -188,14 +191,14 @@ Partial Public Class frmMain
                                                                    ' The output keeps the input file name inside the
                                                                    ' chosen folder. For example, "C:\in\a.pdf" with
                                                                    ' folder "D:\out" gives "D:\out\a.pdf".
-                                                                   Dim output As String = System.IO.Path.Combine(txtCompressSaveTo.Text, System.IO.Path.GetFileName(ucPdfComp.tlSplit.Nodes(idx).GetValue(3)))
+                                                                   Dim output As String = System.IO.Path.Combine(saveTo, System.IO.Path.GetFileName(ucPdfComp.tlSplit.Nodes(idx).GetValue(3)))
 
                                                                    ' A failure on one file is swallowed so the
                                                                    ' remaining files are still compressed.
                                                                    Try
                                                                        FENTEDOR.PDF.SplitMerge.clsHelper.CompressPdf(path,
                                                                                 output,
-                                                                                Me.txtImageQuality.Value,
+                                                                                quality,
                                                                               ucPdfComp.tlSplit.Nodes(idx).GetValue("Pwd"))
 
                                                                    Catch ex As Exception
