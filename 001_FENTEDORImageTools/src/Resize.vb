@@ -180,15 +180,11 @@ Public Class Resize
 
     Public Shared Function GetImageSize(_img As Byte()) As Size
         Try
-            Dim img As Image
-
             Using strmImg As New System.IO.MemoryStream(_img)
 
                 ' validateImageData False skips full validation, so only enough of the data is parsed
                 ' to read the size.
-                img = Image.FromStream(strmImg, False, False)
-
-                Using img
+                Using img As Image = Image.FromStream(strmImg, False, False)
                     Return img.Size
                 End Using
             End Using
@@ -201,15 +197,11 @@ Public Class Resize
 
     Public Shared Function GetImageSize(_ImgPath As String) As Size
         Try
-            Dim img As Image
-
             Dim b As Byte() = FileIO.FileSystem.ReadAllBytes(_ImgPath)
 
             Using strmImg As New System.IO.MemoryStream(b)
 
-                img = Image.FromStream(strmImg, False, False)
-
-                Using img
+                Using img As Image = Image.FromStream(strmImg, False, False)
                     Return img.Size
                 End Using
             End Using

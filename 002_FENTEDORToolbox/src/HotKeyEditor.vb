@@ -87,8 +87,7 @@ Public Class HotKeyEditor
         ' Cleared before each popup so CloseUp can tell whether the user changed anything this
         ' time.
         hkSelector.Modified = False
-        ' Prepared from a copy of the stored key.
-        hkSelector.Prepare(New HotKey(mSelectedKey.Win, mSelectedKey.Shift, mSelectedKey.Ctrl, mSelectedKey.Alt, mSelectedKey.KeyCode))
+        hkSelector.Prepare(mSelectedKey)
     End Sub
 
     Private Sub PrepareButtons()

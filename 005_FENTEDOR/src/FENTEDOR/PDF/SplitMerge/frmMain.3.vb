@@ -89,7 +89,7 @@ Partial Public Class frmMain
                 SplashScreenManager1.ShowWaitForm()
                 Me.pdfRemover.LoadDocument(path)
                 ' Viewer pages are numbered from 1. Thumbnails stay in tblPages, so the document
-                ' is closed once all of them are rendered.
+                ' is closed in Finally once all of them are rendered, or when rendering fails.
                 For p As Integer = 1 To Me.pdfRemover.PageCount
                     Dim img As Image = pdfRemover.CreateBitmap(p, 256)
                     ' The integer p is compared as text, so "3" matches but "03" does not.
@@ -99,7 +99,6 @@ Partial Public Class frmMain
                         tblPages.Rows.Add(p, img, False)
                     End If
                 Next
-                pdfRemover.CloseDocument()
 
                 dgv00.RefreshDataSource()
             Catch ex As Exception
