@@ -57,11 +57,7 @@ Public Class Filters
 
     Private Shared Function Overlay_(ByVal _Img As Image, ByVal _Color As Color) As Image
         ' The input must really be a Bitmap, because a Metafile fails this cast.
-        Dim temp = CType(_Img, Bitmap)
-
-        temp = ColorOverlay_(temp, _Color)
-
-        Return temp
+        Return ColorOverlay_(CType(_Img, Bitmap), _Color)
     End Function
 
     ''' <param name="sourceImage">The input image.</param>
@@ -303,7 +299,7 @@ Public Class Filters
         Dim clrGreenImg As Integer(,) = New Integer(imgWidth - 1, imgHeight - 1) {}
         Dim clrBlueImg As Integer(,) = New Integer(imgWidth - 1, imgHeight - 1) {}
         ' Compared with the squared gradient, so this equals a magnitude of 128.
-        Dim imgDefInt As Integer = 16384
+        Dim threshold As Integer = 16384
         For i = 0 To imgWidth - 1
             For j = 0 To imgHeight - 1
                 clrRedImg(i, j) = bmpTemp.GetPixel(i, j).R
@@ -317,9 +313,9 @@ Public Class Filters
         Dim RY As Integer = 0
         Dim GY As Integer = 0
         Dim BY As Integer = 0
-        Dim rTot As Integer = 0
-        Dim gTot As Integer = 0
-        Dim bTot As Integer = 0
+        Dim red As Integer = 0
+        Dim green As Integer = 0
+        Dim blue As Integer = 0
         ' The outer one-pixel frame is skipped and keeps its original colour. An image narrower or
         ' shorter than 3 pixels is returned unchanged.
         For i = 1 To bmpTemp.Width - 1 - 1
@@ -330,25 +326,25 @@ Public Class Filters
                 GY = 0
                 BX = 0
                 BY = 0
-                rTot = 0
-                gTot = 0
-                bTot = 0
-                For width = -1 To 1
-                    For height = -1 To 1
-                        rTot = clrRedImg(i + height, j + width)
-                        RX += MatrixX(width + 1, height + 1) * rTot
-                        RY += MatrixY(width + 1, height + 1) * rTot
-                        gTot = clrGreenImg(i + height, j + width)
-                        GX += MatrixX(width + 1, height + 1) * gTot
-                        GY += MatrixY(width + 1, height + 1) * gTot
-                        bTot = clrBlueImg(i + height, j + width)
-                        BX += MatrixX(width + 1, height + 1) * bTot
-                        BY += MatrixY(width + 1, height + 1) * bTot
-                    Next height
-                Next width
+                red = 0
+                green = 0
+                blue = 0
+                For dy = -1 To 1
+                    For dx = -1 To 1
+                        red = clrRedImg(i + dx, j + dy)
+                        RX += MatrixX(dy + 1, dx + 1) * red
+                        RY += MatrixY(dy + 1, dx + 1) * red
+                        green = clrGreenImg(i + dx, j + dy)
+                        GX += MatrixX(dy + 1, dx + 1) * green
+                        GY += MatrixY(dy + 1, dx + 1) * green
+                        blue = clrBlueImg(i + dx, j + dy)
+                        BX += MatrixX(dy + 1, dx + 1) * blue
+                        BY += MatrixY(dy + 1, dx + 1) * blue
+                    Next dx
+                Next dy
                 ' A pixel becomes transparent only when all three channels have gradient magnitude
                 ' 128 or less. Otherwise it becomes black.
-                If (RX * RX + RY * RY <= imgDefInt) AndAlso (GX * GX + GY * GY <= imgDefInt) AndAlso (BX * BX + BY * BY <= imgDefInt) Then
+                If (RX * RX + RY * RY <= threshold) AndAlso (GX * GX + GY * GY <= threshold) AndAlso (BX * BX + BY * BY <= threshold) Then
                     bmpImage.SetPixel(i, j, Color.Transparent)
                 Else
                     bmpImage.SetPixel(i, j, Color.Black)

@@ -43,8 +43,8 @@ Public Class Resize
         If preserveAspectRatio Then
             Dim originalWidth As Integer = image.Width
             Dim originalHeight As Integer = image.Height
-            Dim percentWidth As Single = CType(size.Width, Single) / CType(originalWidth, Single)
-            Dim percentHeight As Single = CType(size.Height, Single) / CType(originalHeight, Single)
+            Dim percentWidth As Single = size.Width / CType(originalWidth, Single)
+            Dim percentHeight As Single = size.Height / CType(originalHeight, Single)
             Dim percent As Single = If(percentHeight < percentWidth, percentHeight, percentWidth)
             newWidth = Math.Max(1, CType(originalWidth * percent, Integer))
             newHeight = Math.Max(1, CType(originalHeight * percent, Integer))
@@ -95,65 +95,65 @@ Public Class Resize
     ''' <summary>
     ''' Align Image For Icon
     ''' </summary>
-    Public Shared Function AlignImageForIcon(_SvgFile As Image) As Image
-        If _SvgFile Is Nothing Then Return Nothing
+    Public Shared Function AlignImageForIcon(_Image As Image) As Image
+        If _Image Is Nothing Then Return Nothing
 
-        If _SvgFile.Width < _SvgFile.Height Then
-            Dim j As New Bitmap(_SvgFile.Height, _SvgFile.Height)
-            Dim k As Graphics = Graphics.FromImage(j)
+        If _Image.Width < _Image.Height Then
+            Dim squareImage As New Bitmap(_Image.Height, _Image.Height)
+            Dim g As Graphics = Graphics.FromImage(squareImage)
             ' An odd difference gives a half-pixel offset. For example, 60×101 is drawn at x =
             ' 20.5.
-            Dim vv As Double = (_SvgFile.Height - _SvgFile.Width) / 2
-            k.DrawImage(_SvgFile,
-                            New RectangleF(CSng(vv), 0, _SvgFile.Width, _SvgFile.Height),
-                            New RectangleF(0, 0, _SvgFile.Width, _SvgFile.Height),
+            Dim offset As Double = (_Image.Height - _Image.Width) / 2
+            g.DrawImage(_Image,
+                            New RectangleF(CSng(offset), 0, _Image.Width, _Image.Height),
+                            New RectangleF(0, 0, _Image.Width, _Image.Height),
                             GraphicsUnit.Pixel)
-            k.Dispose()
-            _SvgFile = j
-        ElseIf _SvgFile.Width > _SvgFile.Height Then
-            Dim j As New Bitmap(_SvgFile.Width, _SvgFile.Width)
-            Dim k As Graphics = Graphics.FromImage(j)
-            Dim vv As Double = (_SvgFile.Width - _SvgFile.Height) / 2
-            k.DrawImage(_SvgFile,
-                            New RectangleF(0, CSng(vv), _SvgFile.Width, _SvgFile.Height),
-                            New RectangleF(0, 0, _SvgFile.Width, _SvgFile.Height),
+            g.Dispose()
+            _Image = squareImage
+        ElseIf _Image.Width > _Image.Height Then
+            Dim squareImage As New Bitmap(_Image.Width, _Image.Width)
+            Dim g As Graphics = Graphics.FromImage(squareImage)
+            Dim offset As Double = (_Image.Width - _Image.Height) / 2
+            g.DrawImage(_Image,
+                            New RectangleF(0, CSng(offset), _Image.Width, _Image.Height),
+                            New RectangleF(0, 0, _Image.Width, _Image.Height),
                             GraphicsUnit.Pixel)
-            k.Dispose()
-            _SvgFile = j
+            g.Dispose()
+            _Image = squareImage
         End If
 
-        Return _SvgFile
+        Return _Image
     End Function
 
     ''' <summary>
     ''' Applies the same square padding as the overload above.
     ''' </summary>
-    Public Shared Function AlignImageForIcon(_SvgFile As Image, _size As Size) As Image
-        If _SvgFile Is Nothing Then Return _SvgFile
+    Public Shared Function AlignImageForIcon(_Image As Image, _size As Size) As Image
+        If _Image Is Nothing Then Return _Image
 
-        If _SvgFile.Width < _SvgFile.Height Then
-            Dim j As New Bitmap(_SvgFile.Height, _SvgFile.Height)
-            Dim k As Graphics = Graphics.FromImage(j)
-            Dim vv As Double = (_SvgFile.Height - _SvgFile.Width) / 2
-            k.DrawImage(_SvgFile,
-                            New RectangleF(CSng(vv), 0, _SvgFile.Width, _SvgFile.Height),
-                            New RectangleF(0, 0, _SvgFile.Width, _SvgFile.Height),
+        If _Image.Width < _Image.Height Then
+            Dim squareImage As New Bitmap(_Image.Height, _Image.Height)
+            Dim g As Graphics = Graphics.FromImage(squareImage)
+            Dim offset As Double = (_Image.Height - _Image.Width) / 2
+            g.DrawImage(_Image,
+                            New RectangleF(CSng(offset), 0, _Image.Width, _Image.Height),
+                            New RectangleF(0, 0, _Image.Width, _Image.Height),
                             GraphicsUnit.Pixel)
-            k.Dispose()
-            _SvgFile = j
-        ElseIf _SvgFile.Width > _SvgFile.Height Then
-            Dim j As New Bitmap(_SvgFile.Width, _SvgFile.Width)
-            Dim k As Graphics = Graphics.FromImage(j)
-            Dim vv As Double = (_SvgFile.Width - _SvgFile.Height) / 2
-            k.DrawImage(_SvgFile,
-                            New RectangleF(0, CSng(vv), _SvgFile.Width, _SvgFile.Height),
-                            New RectangleF(0, 0, _SvgFile.Width, _SvgFile.Height),
+            g.Dispose()
+            _Image = squareImage
+        ElseIf _Image.Width > _Image.Height Then
+            Dim squareImage As New Bitmap(_Image.Width, _Image.Width)
+            Dim g As Graphics = Graphics.FromImage(squareImage)
+            Dim offset As Double = (_Image.Width - _Image.Height) / 2
+            g.DrawImage(_Image,
+                            New RectangleF(0, CSng(offset), _Image.Width, _Image.Height),
+                            New RectangleF(0, 0, _Image.Width, _Image.Height),
                             GraphicsUnit.Pixel)
-            k.Dispose()
-            _SvgFile = j
+            g.Dispose()
+            _Image = squareImage
         End If
 
-        Return _SvgFile
+        Return _Image
     End Function
 
     Public Shared Function CropImage(_nImage As Image, _x As Integer, _y As Integer, _w As Integer, _h As Integer) As Image
