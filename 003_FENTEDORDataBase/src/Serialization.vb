@@ -11,14 +11,14 @@ Public Module Serialization
     ''' </summary>
     Public Function DeserializeObject(_Str As String, obj As Object) As Object
 
-        Dim agntIndex As Object = New Object
+        Dim result As Object
         Using XReader = New IO.StreamReader(New IO.MemoryStream(System.Text.Encoding.UTF8.GetBytes(_Str)))
             Dim xml As New XmlSerializer(obj.GetType())
-            agntIndex = xml.Deserialize(XReader)
+            result = xml.Deserialize(XReader)
             XReader.Close()
         End Using
 
-        Return agntIndex
+        Return result
 
     End Function
 
@@ -42,8 +42,8 @@ Public Module Serialization
         Using xmlReader As IO.StringReader = New IO.StringReader(xml)
 
             Using reader As System.Xml.XmlReader = System.Xml.XmlReader.Create(xmlReader)
-                Dim xml2 As System.Runtime.Serialization.DataContractSerializer = New System.Runtime.Serialization.DataContractSerializer(GetType(T))
-                Dim obj As T = CType(xml2.ReadObject(reader), T)
+                Dim serializer As New System.Runtime.Serialization.DataContractSerializer(GetType(T))
+                Dim obj As T = CType(serializer.ReadObject(reader), T)
                 Return Task.FromResult(obj)
             End Using
 
@@ -52,13 +52,13 @@ Public Module Serialization
 
     Public Function SerializeObjectAsync(obj As Object) As Task(Of String)
 
-        Using xmlwriter As New IO.MemoryStream()
+        Using stream As New IO.MemoryStream()
             ' The reader wraps the same stream the serializer writes into.
-            Using reader As New IO.StreamReader(xmlwriter)
-                Dim xml2 As System.Runtime.Serialization.DataContractSerializer = New System.Runtime.Serialization.DataContractSerializer(obj.GetType)
-                xml2.WriteObject(xmlwriter, obj)
+            Using reader As New IO.StreamReader(stream)
+                Dim serializer As New System.Runtime.Serialization.DataContractSerializer(obj.GetType)
+                serializer.WriteObject(stream, obj)
                 ' Rewind so the reader starts from the first byte written.
-                xmlwriter.Position = 0
+                stream.Position = 0
                 Return Task.FromResult(reader.ReadToEnd())
             End Using
         End Using
