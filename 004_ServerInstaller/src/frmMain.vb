@@ -36,14 +36,12 @@ Public Class frmMain
 
             ' The file's text is taken as a file name inside the application folder, e.g.
             ' "Ext.dll" gives "<app folder>\Ext.dll".
-            Dim serverPathArr As String = My.Computer.FileSystem.ReadAllText(My.Application.Info.DirectoryPath & "\server.dll")
-            Dim serverPath As String = My.Application.Info.DirectoryPath & "\" & serverPathArr
+            Dim serverFileName As String = My.Computer.FileSystem.ReadAllText(My.Application.Info.DirectoryPath & "\server.dll")
+            Dim serverPath As String = My.Application.Info.DirectoryPath & "\" & serverFileName
 
             ' On a 32-bit OS the batch file does the whole job. The icon only shows that it was
             ' started, since Process.Start does not wait for it.
             If Environment.Is64BitOperatingSystem = False Then
-
-                Dim proc As New Process
 
                 Process.Start(My.Application.Info.DirectoryPath & "\install.bat")
 
@@ -121,12 +119,10 @@ Public Class frmMain
     Private Sub btnUnInstall_Click(sender As Object, e As EventArgs) Handles btnUnInstall.Click
 
         Try
-            Dim serverPathArr As String = My.Computer.FileSystem.ReadAllText(My.Application.Info.DirectoryPath & "\server.dll")
-            Dim serverPath As String = My.Application.Info.DirectoryPath & "\" & serverPathArr
+            Dim serverFileName As String = My.Computer.FileSystem.ReadAllText(My.Application.Info.DirectoryPath & "\server.dll")
+            Dim serverPath As String = My.Application.Info.DirectoryPath & "\" & serverFileName
 
             If Environment.Is64BitOperatingSystem = False Then
-
-                Dim proc As New Process
 
                 Process.Start(My.Application.Info.DirectoryPath & "\uninstall.bat")
 
