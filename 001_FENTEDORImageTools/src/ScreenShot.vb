@@ -43,12 +43,12 @@ Public Class ScreenShot
         Dim graphicsObject As Graphics = Graphics.FromImage(newImage)
         ' While this HDC is held, the Graphics cannot be used. ReleaseHdc must therefore come
         ' before Dispose and before any GDI+ use of newImage.
-        Dim desktopDeviceContext As IntPtr = graphicsObject.GetHdc()
+        Dim imageDeviceContext As IntPtr = graphicsObject.GetHdc()
         ' The window DC must be released with the same handle it was taken from.
         Dim windowDeviceContext As IntPtr = GetWindowDC(windowHandle)
-        BitBlt(desktopDeviceContext, 0, 0, size.Width, size.Height, windowDeviceContext, location.X, location.Y, SRCCOPY)
+        BitBlt(imageDeviceContext, 0, 0, size.Width, size.Height, windowDeviceContext, location.X, location.Y, SRCCOPY)
         ReleaseDC(windowHandle, windowDeviceContext)
-        graphicsObject.ReleaseHdc(desktopDeviceContext)
+        graphicsObject.ReleaseHdc(imageDeviceContext)
         graphicsObject.Dispose()
 
         Return newImage
