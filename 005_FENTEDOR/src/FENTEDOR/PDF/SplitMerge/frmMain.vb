@@ -41,7 +41,7 @@ Partial Public Class frmMain
         Me.Icon = LicenseCodes.SoftwareIcon
         AddHandler LicenseChecker.OnCheckedOK, AddressOf mstLicense.Checked
     End Sub
-    Private Sub txtName_ButtonClick(e As Object, [as] As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles txtName.ButtonClick
+    Private Sub txtName_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles txtName.ButtonClick
         Try
             ' Resets the output name to the file's base name from column 0.
             If ucSplitList.tlSplit.FocusedNode Is Nothing = False Then txtName.Text = GetBaseName(ucSplitList.tlSplit.FocusedNode)
@@ -70,7 +70,7 @@ Partial Public Class frmMain
         Return e.GetValue(6).ToString
     End Function
 
-    Private Sub chkSinglePagePDF_CheckedChanged(e As Object, [as] As EventArgs) Handles chkSinglePagePDF.CheckedChanged
+    Private Sub chkSinglePagePDF_CheckedChanged(sender As Object, e As EventArgs) Handles chkSinglePagePDF.CheckedChanged
         If _Loading = True Then Return
 
         SetSettings()
@@ -132,7 +132,7 @@ Partial Public Class frmMain
             End If
         End If
     End Sub
-    Private Sub FrmMain_Load(e As Object, [as] As EventArgs) Handles Me.Load
+    Private Sub FrmMain_Load(sender As Object, e As EventArgs) Handles Me.Load
         Me.Icon = My.Resources.LogoResources.Icon
         nfMain.SelectedPageIndex = 0
 
@@ -198,42 +198,42 @@ Partial Public Class frmMain
         My.Settings.Save()
     End Sub
 
-    Private Sub ChkEveyPage_CheckedChanged(e As Object, [as] As EventArgs) Handles chkEveyPage.CheckedChanged
+    Private Sub ChkEveyPage_CheckedChanged(sender As Object, e As EventArgs) Handles chkEveyPage.CheckedChanged
         If _Loading = True Then Return
 
         SetSettings()
     End Sub
 
-    Private Sub TxtPages_EditValueChanged(e As Object, [as] As EventArgs) Handles txtPages.EditValueChanged
-        If _Loading = True Then Return
-
-        SetSettings()
-
-    End Sub
-
-    Private Sub ChkNoFiles_CheckedChanged(e As Object, [as] As EventArgs) Handles chkNoFiles.CheckedChanged
-        If _Loading = True Then Return
-
-        SetSettings()
-    End Sub
-
-    Private Sub TxtFiles_EditValueChanged(e As Object, [as] As EventArgs) Handles txtFiles.EditValueChanged
+    Private Sub TxtPages_EditValueChanged(sender As Object, e As EventArgs) Handles txtPages.EditValueChanged
         If _Loading = True Then Return
 
         SetSettings()
 
     End Sub
 
-    Private Sub ChkCustom_CheckedChanged(e As Object, [as] As EventArgs) Handles chkCustom.CheckedChanged
+    Private Sub ChkNoFiles_CheckedChanged(sender As Object, e As EventArgs) Handles chkNoFiles.CheckedChanged
         If _Loading = True Then Return
 
         SetSettings()
     End Sub
 
-    Private Sub TxtRange_ButtonClick(e As Object, [as] As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles txtRange.ButtonClick
+    Private Sub TxtFiles_EditValueChanged(sender As Object, e As EventArgs) Handles txtFiles.EditValueChanged
         If _Loading = True Then Return
 
-        If [as].Button.Index = 0 Then 'add
+        SetSettings()
+
+    End Sub
+
+    Private Sub ChkCustom_CheckedChanged(sender As Object, e As EventArgs) Handles chkCustom.CheckedChanged
+        If _Loading = True Then Return
+
+        SetSettings()
+    End Sub
+
+    Private Sub TxtRange_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles txtRange.ButtonClick
+        If _Loading = True Then Return
+
+        If e.Button.Index = 0 Then 'add
             ' A range is added only if it is non-blank, not already listed and made of digits, '-'
             ' and ',' alone; "1-3,5" passes, "1-3;5" or "1 - 3" opens the range style help
             ' instead.
@@ -265,7 +265,7 @@ Partial Public Class frmMain
         Next
         Return False
     End Function
-    Private Sub BtnClearRanges_Click(e As Object, [as] As EventArgs) Handles btnClearRanges.Click
+    Private Sub BtnClearRanges_Click(sender As Object, e As EventArgs) Handles btnClearRanges.Click
         Try
             If lstPagesSplit.Items.Count = 0 Then Return
 
@@ -283,7 +283,7 @@ Partial Public Class frmMain
         End Try
     End Sub
 
-    Private Sub BtnRemoveRange_Click(e As Object, [as] As EventArgs) Handles btnRemoveRange.Click
+    Private Sub BtnRemoveRange_Click(sender As Object, e As EventArgs) Handles btnRemoveRange.Click
         Try
             If lstPagesSplit.Items.Count = 0 Then Return
 
@@ -301,13 +301,13 @@ Partial Public Class frmMain
         End Try
     End Sub
 
-    Private Sub ChkNotSet_CheckedChanged(e As Object, [as] As EventArgs) Handles chkNotSet.CheckedChanged
+    Private Sub ChkNotSet_CheckedChanged(sender As Object, e As EventArgs) Handles chkNotSet.CheckedChanged
         If _Loading = True Then Return
 
         SetSettings()
     End Sub
 
-    Private Sub PdfSplitView_PasswordRequested(e As Object, [as] As PdfPasswordRequestedEventArgs) Handles pdfSplitView.PasswordRequested
+    Private Sub PdfSplitView_PasswordRequested(sender As Object, e As PdfPasswordRequestedEventArgs) Handles pdfSplitView.PasswordRequested
         ' Column 7 caches the password so the dialog appears only once per file. If the dialog is
         ' cancelled no password is given and the viewer opens nothing.
         If IsNothing(ucSplitList.tlSplit.FocusedNode.GetValue(7)) = False AndAlso ucSplitList.tlSplit.FocusedNode.GetValue(7).ToString <> "" Then
@@ -316,7 +316,7 @@ Partial Public Class frmMain
             For iT As Integer = 0 To cPassword.Length - 1
                 iPassWord.AppendChar(cPassword(iT))
             Next
-            [as].Password = iPassWord
+            e.Password = iPassWord
         Else
             Dim frmP As New frmPassword
             frmP.txtFileName.Text = ucSplitList.tlSplit.FocusedNode.GetValue(0)
@@ -326,7 +326,7 @@ Partial Public Class frmMain
                 For iT As Integer = 0 To frmP.Password.Length - 1
                     iPassWord.AppendChar(frmP.Password(iT))
                 Next
-                [as].Password = iPassWord
+                e.Password = iPassWord
             End If
         End If
     End Sub
@@ -423,7 +423,7 @@ Partial Public Class frmMain
 
         End If
     End Sub
-    Private Sub TxtFormat_SelectedIndexChanged(e As Object, [as] As EventArgs) Handles txtFormat.SelectedIndexChanged
+    Private Sub TxtFormat_SelectedIndexChanged(sender As Object, e As EventArgs) Handles txtFormat.SelectedIndexChanged
         Try
             If _Loading = True Then Return
             ' Column 6 stores the chosen output format per file.
