@@ -226,12 +226,12 @@ Partial Public Class frmMain
     ''' Annotations are stripped only when keeppassword is False. An exception stops the pass for
     ''' the remaining pages and is only written to debug output.
     ''' </summary>
-    Private Sub RemoveAnnotations(e As PdfLoadedDocument, keeppassword As Boolean)
+    Private Sub RemoveAnnotations(document As PdfLoadedDocument, keeppassword As Boolean)
         If keeppassword = False Then
             Try
                 Dim annotations As PdfLoadedAnnotationCollection = Nothing
-                For p As Integer = 0 To e.Pages.Count - 1
-                    annotations = e.Pages(p).Annotations
+                For p As Integer = 0 To document.Pages.Count - 1
+                    annotations = document.Pages(p).Annotations
                     Dim count As Integer = annotations.Count
                     ' Removing from the end keeps the indexes of items not yet visited stable.
                     For i As Integer = count - 1 To 0 Step -1
@@ -247,16 +247,16 @@ Partial Public Class frmMain
     ''' Form fields are stripped only when keeppassword is False and the document has a form. Errors
     ''' go to debug output only.
     ''' </summary>
-    Private Sub RemoveFormFields(e As PdfLoadedDocument, keeppassword As Boolean)
+    Private Sub RemoveFormFields(document As PdfLoadedDocument, keeppassword As Boolean)
         If keeppassword = False Then
-            If Not e.Form Is Nothing Then
+            If Not document.Form Is Nothing Then
                 Try
-                    Dim fieldCount As Integer = e.Form.Fields.Count
+                    Dim fieldCount As Integer = document.Form.Fields.Count
                     ' Iterates backwards for the same reason as in RemoveAnnotations.
                     For f As Integer = fieldCount - 1 To 0 Step -1
-                        Dim field As Syncfusion.Pdf.Interactive.PdfField = e.Form.Fields(f)
+                        Dim field As Syncfusion.Pdf.Interactive.PdfField = document.Form.Fields(f)
                         If Not field Is Nothing Then
-                            e.Form.Fields.Remove(field)
+                            document.Form.Fields.Remove(field)
                         End If
                     Next
                 Catch ex As Exception

@@ -133,10 +133,10 @@ Partial Public Class frmMain
     ''' expands to every page from a to b. For example, "1-3,5" gives 1, 2, 3, 5. A reversed range
     ''' such as "5-3" adds nothing, and a non-numeric range bound throws FormatException.
     ''' </summary>
-    Public Function GetPages(e As String) As String()
+    Public Function GetPages(range As String) As String()
         Dim lst As New List(Of String) With {.Capacity = 0}
-        If e.Contains(",") Then
-            Dim arr() As String = e.Split(CChar(","))
+        If range.Contains(",") Then
+            Dim arr() As String = range.Split(CChar(","))
             For i = 0 To arr.Length - 1
                 If arr(i).Trim.Contains("-") Then
                     Dim p() As String = arr(i).Trim.Split(CChar("-"))
@@ -149,8 +149,8 @@ Partial Public Class frmMain
                     lst.Add(arr(i).Trim)
                 End If
             Next
-        ElseIf e.Contains("-") Then
-            Dim p() As String = e.Trim.Split(CChar("-"))
+        ElseIf range.Contains("-") Then
+            Dim p() As String = range.Trim.Split(CChar("-"))
             Dim lower As Integer = Integer.Parse(p(0).Trim)
             Dim upper As Integer = If(p(1).Trim <> "", Integer.Parse(p(1).Trim), Integer.Parse(p(0).Trim))
             For x As Integer = lower To upper
@@ -159,7 +159,7 @@ Partial Public Class frmMain
         Else
             ' A single value without a comma or dash is passed on as given, without Trim or a
             ' number check.
-            lst.Add(e)
+            lst.Add(range)
         End If
         Return lst.ToArray()
     End Function

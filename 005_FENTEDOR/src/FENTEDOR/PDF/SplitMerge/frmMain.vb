@@ -54,20 +54,20 @@ Partial Public Class frmMain
     ''' <summary>
     ''' Node columns: 0 base name, 3 path, 4 split setting, 5 new name, 6 format, 7 password.
     ''' </summary>
-    Public Function GetBaseName(e As TreeListNode) As String
-        Return e.GetValue(0).ToString
+    Public Function GetBaseName(node As TreeListNode) As String
+        Return node.GetValue(0).ToString
     End Function
-    Public Function GetPath(e As TreeListNode) As String
-        Return e.GetValue(3).ToString
+    Public Function GetPath(node As TreeListNode) As String
+        Return node.GetValue(3).ToString
     End Function
-    Public Function GetSettings(e As TreeListNode) As String
-        Return e.GetValue(4).ToString
+    Public Function GetSettings(node As TreeListNode) As String
+        Return node.GetValue(4).ToString
     End Function
-    Public Function GetNewName(e As TreeListNode) As String
-        Return e.GetValue(5).ToString
+    Public Function GetNewName(node As TreeListNode) As String
+        Return node.GetValue(5).ToString
     End Function
-    Public Function GetFormat(e As TreeListNode) As String
-        Return e.GetValue(6).ToString
+    Public Function GetFormat(node As TreeListNode) As String
+        Return node.GetValue(6).ToString
     End Function
 
     Private Sub chkSinglePagePDF_CheckedChanged(sender As Object, e As EventArgs) Handles chkSinglePagePDF.CheckedChanged
@@ -255,10 +255,10 @@ Partial Public Class frmMain
     ''' <summary>
     ''' True when any character is neither a digit nor '-' or ','.
     ''' </summary>
-    Public Function IsAlphabetUsed(e As String) As Boolean
-        For iT As Integer = 0 To e.Length - 1
-            If IsNumeric(e(iT)) = False Then
-                If e(iT) <> "-" AndAlso e(iT) <> "," Then
+    Public Function IsAlphabetUsed(range As String) As Boolean
+        For iT As Integer = 0 To range.Length - 1
+            If IsNumeric(range(iT)) = False Then
+                If range(iT) <> "-" AndAlso range(iT) <> "," Then
                     Return True
                 End If
             End If
