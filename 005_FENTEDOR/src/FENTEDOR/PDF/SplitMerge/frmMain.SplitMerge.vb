@@ -263,11 +263,11 @@ Partial Public Class frmMain
     ''' The prompt is limited to changes made while the editor is active. Answering No cancels the
     ''' change, which keeps both the option and the queued items.
     ''' </summary>
-    Private Sub ChkNone_EditValueChanging(sender As Object, e As DevExpress.XtraEditors.Controls.ChangingEventArgs) Handles chkCustomMerge.EditValueChanging, chkSimpleMerge.EditValueChanging
+    Private Sub MergeOption_EditValueChanging(sender As Object, e As DevExpress.XtraEditors.Controls.ChangingEventArgs) Handles chkCustomMerge.EditValueChanging, chkSimpleMerge.EditValueChanging
         If tlSplit.Nodes.Count > 0 Then
             If CType(sender, CheckEdit).IsEditorActive Then
                 If XtraMessageBox.Show("Current list items will be removed. Continue?", "Remove Items", Windows.Forms.MessageBoxButtons.YesNo) = Windows.Forms.DialogResult.No Then
-                    CType(e, System.ComponentModel.CancelEventArgs).Cancel = True
+                    e.Cancel = True
                 End If
             End If
         End If
