@@ -184,7 +184,7 @@ Partial Public Class frmMain
         Dim saveTo As String = txtCompressSaveTo.Text, quality = Me.txtImageQuality.Value
         Task.Run(Async Function()
                      Try
-                         Dim gs As Object = Await Task.Run(Function()
+                         Await Task.Run(Sub()
                                                                For idx As Integer = 0 To ucPdfComp.tlSplit.Nodes.Count - 1
                                                                    Dim path As String = GetPath(ucPdfComp.tlSplit.Nodes(idx))
                                                                    ' The output keeps the input file name inside the
@@ -204,8 +204,7 @@ Partial Public Class frmMain
 
                                                                    End Try
                                                                Next
-                                                               Return True
-                                                           End Function)
+                                                           End Sub)
                      Finally
                          ' This is set in Finally so the wait loop below ends even if the outer
                          ' task throws.
