@@ -23,8 +23,6 @@ Namespace FENTEDOR.PDF.SplitMerge
 Partial Public Class frmMain
     Inherits DevExpress.XtraEditors.XtraForm
 
-    'Required by the Windows Form Designer
-
     Private Sub frmMain_DragDrop(sender As Object, e As DragEventArgs) Handles Me.DragDrop
         Try
             If Me.nfMain.SelectedPageIndex = 0 Then
