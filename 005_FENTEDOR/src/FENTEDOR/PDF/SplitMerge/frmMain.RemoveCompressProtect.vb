@@ -23,8 +23,6 @@ Namespace FENTEDOR.PDF.SplitMerge
 Partial Public Class frmMain
     Inherits DevExpress.XtraEditors.XtraForm
 
-    'Required by the Windows Form Designer
-
     Private Sub frmMain_DragDrop(sender As Object, e As DragEventArgs) Handles Me.DragDrop
         Try
             If Me.nfMain.SelectedPageIndex = 0 Then
@@ -184,7 +182,7 @@ Partial Public Class frmMain
         Dim saveTo As String = txtCompressSaveTo.Text, quality = Me.txtImageQuality.Value
         Task.Run(Async Function()
                      Try
-                         Dim gs As Object = Await Task.Run(Function()
+                         Await Task.Run(Sub()
                                                                For idx As Integer = 0 To ucPdfComp.tlSplit.Nodes.Count - 1
                                                                    Dim path As String = GetPath(ucPdfComp.tlSplit.Nodes(idx))
                                                                    ' The output keeps the input file name inside the
@@ -204,8 +202,7 @@ Partial Public Class frmMain
 
                                                                    End Try
                                                                Next
-                                                               Return True
-                                                           End Function)
+                                                           End Sub)
                      Finally
                          ' This is set in Finally so the wait loop below ends even if the outer
                          ' task throws.
@@ -226,12 +223,12 @@ Partial Public Class frmMain
     ''' Annotations are stripped only when keeppassword is False. An exception stops the pass for
     ''' the remaining pages and is only written to debug output.
     ''' </summary>
-    Private Sub RemoveAnnotations(e As PdfLoadedDocument, keeppassword As Boolean)
+    Private Sub RemoveAnnotations(document As PdfLoadedDocument, keeppassword As Boolean)
         If keeppassword = False Then
             Try
                 Dim annotations As PdfLoadedAnnotationCollection = Nothing
-                For p As Integer = 0 To e.Pages.Count - 1
-                    annotations = e.Pages(p).Annotations
+                For p As Integer = 0 To document.Pages.Count - 1
+                    annotations = document.Pages(p).Annotations
                     Dim count As Integer = annotations.Count
                     ' Removing from the end keeps the indexes of items not yet visited stable.
                     For i As Integer = count - 1 To 0 Step -1
@@ -247,16 +244,16 @@ Partial Public Class frmMain
     ''' Form fields are stripped only when keeppassword is False and the document has a form. Errors
     ''' go to debug output only.
     ''' </summary>
-    Private Sub RemoveFormFields(e As PdfLoadedDocument, keeppassword As Boolean)
+    Private Sub RemoveFormFields(document As PdfLoadedDocument, keeppassword As Boolean)
         If keeppassword = False Then
-            If Not e.Form Is Nothing Then
+            If Not document.Form Is Nothing Then
                 Try
-                    Dim fieldCount As Integer = e.Form.Fields.Count
+                    Dim fieldCount As Integer = document.Form.Fields.Count
                     ' Iterates backwards for the same reason as in RemoveAnnotations.
                     For f As Integer = fieldCount - 1 To 0 Step -1
-                        Dim field As Syncfusion.Pdf.Interactive.PdfField = e.Form.Fields(f)
+                        Dim field As Syncfusion.Pdf.Interactive.PdfField = document.Form.Fields(f)
                         If Not field Is Nothing Then
-                            e.Form.Fields.Remove(field)
+                            document.Form.Fields.Remove(field)
                         End If
                     Next
                 Catch ex As Exception
