@@ -62,7 +62,7 @@ Namespace Colors
 		End Function
 
 		Public Overrides Function GetHashCode() As Integer
-			Return CInt(((L.GetHashCode() Xor A.GetHashCode()) Xor B.GetHashCode()))
+			Return ((L.GetHashCode() Xor A.GetHashCode()) Xor B.GetHashCode())
 		End Function
 
 		''' <summary>

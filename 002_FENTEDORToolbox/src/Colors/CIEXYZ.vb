@@ -73,7 +73,7 @@ Namespace Colors
 		End Function
 
 		Public Overrides Function GetHashCode() As Integer
-			Return CInt(((X.GetHashCode() Xor Y.GetHashCode()) Xor Z.GetHashCode()))
+			Return ((X.GetHashCode() Xor Y.GetHashCode()) Xor Z.GetHashCode())
 		End Function
 
 		Public Function ToColor() As Color

@@ -94,7 +94,7 @@ Namespace Colors
 
 		Public Overrides Function GetHashCode() As Integer
 			' Hashes the boxed Double values, so equal components give equal hashes.
-			Return CInt(((Cyan.GetHashCode() Xor Magenta.GetHashCode()) Xor Yellow.GetHashCode()) Xor Black.GetHashCode())
+			Return ((Cyan.GetHashCode() Xor Magenta.GetHashCode()) Xor Yellow.GetHashCode()) Xor Black.GetHashCode()
 		End Function
 
 		Public Function ToColor() As Color
