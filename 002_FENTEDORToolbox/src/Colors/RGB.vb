@@ -140,36 +140,34 @@ Public Class RGB
         Dim var_R As Double = Me.Red / 255.0
         Dim var_G As Double = Me.Green / 255.0
         Dim var_B As Double = Me.Blue / 255.0
-        ' var_Min holds the largest normalized component and var_Max the smallest. The hue,
-        ' saturation and brightness below depend on that.
-        Dim var_Min As Double = Math.Max(var_R, Math.Max(var_G, var_B))
-        Dim var_Max As Double = Math.Min(var_R, Math.Min(var_G, var_B))
+        Dim var_Max As Double = Math.Max(var_R, Math.Max(var_G, var_B))
+        Dim var_Min As Double = Math.Min(var_R, Math.Min(var_G, var_B))
 
         ' The hue sector follows the largest component. RGB(255, 128, 0) gives H = 60 * 0.502 / 1,
         ' about 30.1, with S = 1 and brightness 1.
-        If (var_Min = var_R AndAlso var_G >= var_B) Then
-            If (var_Min - var_Max = 0) Then
+        If (var_Max = var_R AndAlso var_G >= var_B) Then
+            If (var_Max - var_Min = 0) Then
                 H = 0
             Else
-                H = 60 * (var_G - var_B) / (var_Min - var_Max)
+                H = 60 * (var_G - var_B) / (var_Max - var_Min)
             End If
-        ElseIf (var_Min = var_R AndAlso var_G < var_B) Then
+        ElseIf (var_Max = var_R AndAlso var_G < var_B) Then
             ' When red is largest and blue exceeds green, the raw hue is negative, and adding 360
             ' brings it back into 0 to 360.
-            H = (60 * (var_G - var_B) / (var_Min - var_Max)) + 360
-        ElseIf (var_Min = var_G) Then
-            H = (60 * (var_B - var_R) / (var_Min - var_Max)) + 120
-        ElseIf (var_Min = var_B) Then
-            H = (60 * (var_R - var_G) / (var_Min - var_Max)) + 240
+            H = (60 * (var_G - var_B) / (var_Max - var_Min)) + 360
+        ElseIf (var_Max = var_G) Then
+            H = (60 * (var_B - var_R) / (var_Max - var_Min)) + 120
+        ElseIf (var_Max = var_B) Then
+            H = (60 * (var_R - var_G) / (var_Max - var_Min)) + 240
         End If
         ' Black has a largest component of 0. This branch avoids dividing by it.
-        If (var_Min = 0) Then
+        If (var_Max = 0) Then
             S = 0
         Else
-            S = 1 - (var_Max / var_Min)
+            S = 1 - (var_Min / var_Max)
         End If
 
-        Return New HSB(H, S, var_Min)
+        Return New HSB(H, S, var_Max)
     End Function
     ''' <summary>
     ''' Returns the HSL color model of the calling RGB instance.
@@ -182,33 +180,33 @@ Public Class RGB
         Dim var_R As Double = CDbl(Me.Red) / 255.0
         Dim var_G As Double = CDbl(Me.Green) / 255.0
         Dim var_B As Double = CDbl(Me.Blue) / 255.0
-        Dim var_Min As Double = Math.Max(var_R, Math.Max(var_G, var_B))
-        Dim var_Max As Double = Math.Min(var_R, Math.Min(var_G, var_B))
+        Dim var_Max As Double = Math.Max(var_R, Math.Max(var_G, var_B))
+        Dim var_Min As Double = Math.Min(var_R, Math.Min(var_G, var_B))
 
         ' Grey has equal largest and smallest components. Hue is set to 0 here so no later branch
         ' divides by zero.
-        If var_Min = var_Max Then
+        If var_Max = var_Min Then
             h = 0
-        ElseIf var_Min = var_R AndAlso var_G >= var_B Then
-            h = 60 * (var_G - var_B) / (var_Min - var_Max)
-        ElseIf var_Min = var_R AndAlso var_G < var_B Then
-            h = 60 * (var_G - var_B) / (var_Min - var_Max) + 360
-        ElseIf var_Min = var_G Then
-            h = 60 * (var_B - var_R) / (var_Min - var_Max) + 120
-        ElseIf var_Min = var_B Then
-            h = 60 * (var_R - var_G) / (var_Min - var_Max) + 240
+        ElseIf var_Max = var_R AndAlso var_G >= var_B Then
+            h = 60 * (var_G - var_B) / (var_Max - var_Min)
+        ElseIf var_Max = var_R AndAlso var_G < var_B Then
+            h = 60 * (var_G - var_B) / (var_Max - var_Min) + 360
+        ElseIf var_Max = var_G Then
+            h = 60 * (var_B - var_R) / (var_Max - var_Min) + 120
+        ElseIf var_Max = var_B Then
+            h = 60 * (var_R - var_G) / (var_Max - var_Min) + 240
         End If
 
         ' Lightness is the midpoint of the largest and smallest components. RGB(255, 128, 0) gives
         ' l = 0.5 and s = 1.
-        l = (var_Min + var_Max) / 2
+        l = (var_Max + var_Min) / 2
 
-        If l = 0 OrElse var_Min = var_Max Then
+        If l = 0 OrElse var_Max = var_Min Then
             s = 0
         ElseIf 0 < l AndAlso l <= 0.5 Then
-            s = (var_Min - var_Max) / (var_Min + var_Max)
+            s = (var_Max - var_Min) / (var_Max + var_Min)
         ElseIf l > 0.5 Then
-            s = (var_Min - var_Max) / (2 - (var_Min + var_Max))
+            s = (var_Max - var_Min) / (2 - (var_Max + var_Min))
         End If
 
         Return New HSL(h, s, l)
