@@ -56,7 +56,7 @@ Public Class AlignmentEditor
         Try
             Dim btnColl As DevExpress.XtraEditors.Controls.EditorButtonCollection
             'Set up btn
-            btnColl = DirectCast(Me.Properties, RepositoryItemButtonEdit).Buttons
+            btnColl = Me.Properties.Buttons
             ' Replaces the designer's Combo button with a single Glyph button, so btnColl(0) is
             ' that button.
             btnColl.Clear()
@@ -74,7 +74,7 @@ Public Class AlignmentEditor
             Me.Properties.PopupControl = Me.PopupContainerControl1
             Me.Properties.PopupSizeable = False
             'set the size of the popup editor
-            CType(Me.Properties, DevExpress.XtraEditors.Repository.RepositoryItemPopupBase).PopupFormSize = New System.Drawing.Size(200, 160)
+            Me.Properties.PopupFormSize = New System.Drawing.Size(200, 160)
             Me.Properties.ShowPopupCloseButton = False
         Catch ex As Exception
 
