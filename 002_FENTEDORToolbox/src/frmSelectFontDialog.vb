@@ -61,7 +61,7 @@ Friend Class frmSelectFontDialog
         ' Empty or non-numeric text keeps the current size.
         If lstSizes.Text <> "" AndAlso IsNumeric(lstSizes.Text) Then FSize = CInt(lstSizes.Text)
         Dim FName As String = SelectedFont.Name
-        If lstFonts.Text <> "" Then FName = CStr(lstFonts.Text)
+        If lstFonts.Text <> "" Then FName = lstFonts.Text
         Dim FStyle As Drawing.FontStyle
         If chkBold.Checked Then FStyle = FStyle Or FontStyle.Bold
         If chkItalic.Checked Then FStyle = FStyle Or FontStyle.Italic
@@ -70,8 +70,7 @@ Friend Class frmSelectFontDialog
         ' A size of zero or less makes the Font constructor throw, and the form's own font is used
         ' instead.
         Try
-            Dim NFont As New Drawing.Font(FName, FSize, FStyle)
-            Return NFont
+            Return New Drawing.Font(FName, FSize, FStyle)
         Catch ex As Exception
             Return Me.Font
         End Try
