@@ -58,7 +58,7 @@ Class HotkeySelector
         ' cbKeys_SelectedIndexChanged casts it back to Keys. "None" is 0, which is Keys.None, and
         ' the OK check treats it as empty.
         With cbKeys.Properties.Items
-            .Add("None", 0, 0)
+            .Add("None", CInt(Keys.None), 0)
             .Add("A", CInt(Keys.A), 0)
             .Add("B", CInt(Keys.B), 0)
             .Add("C", CInt(Keys.C), 0)
@@ -159,7 +159,7 @@ Class HotkeySelector
             chkControl.Checked = False
             chkWin.Checked = False
 
-            cbKeys.EditValue = 0
+            cbKeys.EditValue = CInt(Keys.None)
         End If
 
         Modified = False
