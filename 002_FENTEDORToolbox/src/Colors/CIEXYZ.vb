@@ -109,23 +109,19 @@ Namespace Colors
 		End Function
 
 		Public Function ToHSB() As HSB
-			Dim rgb As New RGB(ToColor())
-			Return rgb.ToHSB()
+			Return New RGB(ToColor()).ToHSB()
 		End Function
 
 		Public Function ToHSL() As HSL
-			Dim rgb As New RGB(ToColor())
-			Return rgb.ToHSL()
+			Return New RGB(ToColor()).ToHSL()
 		End Function
 
 		Public Function ToCMYK() As CMYK
-			Dim rgb As New RGB(ToColor())
-			Return rgb.ToCMYK()
+			Return New RGB(ToColor()).ToCMYK()
 		End Function
 
 		Public Function ToYUV() As YUV
-			Dim rgb As New RGB(ToColor())
-			Return rgb.ToYUV()
+			Return New RGB(ToColor()).ToYUV()
 		End Function
 
 		Public Function ToLab() As CIELab
