@@ -47,7 +47,7 @@ Namespace Colors
 						shorthexcode = hexcode.ToString()
 
 					End If
-					Dim digits As String = shorthexcode.ToString()
+					Dim digits As String = shorthexcode
 					If digits.StartsWith("#") Then digits = digits.Substring(1)
 					' With Option Strict Off, the "&h" strings convert to Integer. Only the first
 					' six digits are read.
