@@ -37,14 +37,14 @@ Public Class AlignmentEditor
 #End Region
 
 #Region "Methods"
-    Private Sub txtShortcut_CloseUp(sender As Object, e As DevExpress.XtraEditors.Controls.CloseUpEventArgs) Handles Me.CloseUp
+    Private Sub AlignmentEditor_CloseUp(sender As Object, e As DevExpress.XtraEditors.Controls.CloseUpEventArgs) Handles Me.CloseUp
         ' Restores the text to the committed Alignment after the popup closes, unless the selector
         ' reports Modified.
         If hkSelector.Modified Then Exit Sub
         Me.Text = Alignment.ToString
     End Sub
 
-    Private Sub txtShortcut_Popup(sender As Object, e As EventArgs) Handles Me.Popup
+    Private Sub AlignmentEditor_Popup(sender As Object, e As EventArgs) Handles Me.Popup
         ' Cleared on every open so a flag left from an earlier popup cannot block the restore on
         ' close.
         hkSelector.Modified = False

@@ -72,11 +72,11 @@ Public Class FontStyleEditor
         FontStyle = hkSelector.FontStyle
     End Sub
 
-    Private Sub txtShortcut_CloseUp(sender As Object, e As DevExpress.XtraEditors.Controls.CloseUpEventArgs) Handles Me.CloseUp
+    Private Sub FontStyleEditor_CloseUp(sender As Object, e As DevExpress.XtraEditors.Controls.CloseUpEventArgs) Handles Me.CloseUp
         FontStyle = hkSelector.FontStyle
     End Sub
 
-    Private Sub txtShortcut_Popup(sender As Object, e As EventArgs) Handles Me.Popup
+    Private Sub FontStyleEditor_Popup(sender As Object, e As EventArgs) Handles Me.Popup
         ' Load the editor's current style into the selector before it is shown.
         hkSelector.FontStyle = FontStyle
         hkSelector.SetFontStyle()

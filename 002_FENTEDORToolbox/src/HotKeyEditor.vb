@@ -59,7 +59,7 @@ Public Class HotKeyEditor
     ''' Index 1 is the second button added in PrepareButtons. Clearing stores an empty HotKey, so
     ''' the text reads "None".
     ''' </summary>
-    Private Sub txtShortcut_ButtonClick(ByVal sender As Object, ByVal e As ButtonPressedEventArgs) Handles Me.ButtonClick
+    Private Sub HotKeyEditor_ButtonClick(ByVal sender As Object, ByVal e As ButtonPressedEventArgs) Handles Me.ButtonClick
         'In a PopupContainerEdit : Index 0 Dropdown, Index 1 - Unbind
         If e.Button.Index = 1 Then
             If MessageBox.Show(Me.FindForm(), "Remove Hotkey", "Do you want to remove the selected hotkey?", MessageBoxButtons.YesNo) = DialogResult.Yes Then
@@ -69,7 +69,7 @@ Public Class HotKeyEditor
         End If
     End Sub
 
-    Private Sub txtShortcut_CloseUp(ByVal sender As Object, ByVal e As CloseUpEventArgs) Handles Me.CloseUp
+    Private Sub HotKeyEditor_CloseUp(ByVal sender As Object, ByVal e As CloseUpEventArgs) Handles Me.CloseUp
 
         ' An unchanged selector is reset. Either way the text comes from the stored key, not from
         ' the selector.
@@ -83,7 +83,7 @@ Public Class HotKeyEditor
 
 
 
-    Private Sub txtShortcut_Popup(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Popup
+    Private Sub HotKeyEditor_Popup(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Popup
         ' Cleared before each popup so CloseUp can tell whether the user changed anything this
         ' time.
         hkSelector.Modified = False

@@ -39,18 +39,18 @@ Public Class PaddingEditor
     ''' <summary>
     ''' Copies each change from the selector while the popup is still open.
     ''' </summary>
-    Private Sub hkSelector_StyleChanged(sender As Object, e As EventArgs) Handles hkSelector.EditValueChanged
+    Private Sub hkSelector_EditValueChanged(sender As Object, e As EventArgs) Handles hkSelector.EditValueChanged
         ObjectPadding = hkSelector.ObjectPadding
     End Sub
 
-    Private Sub txtShortcut_CloseUp(sender As Object, e As DevExpress.XtraEditors.Controls.CloseUpEventArgs) Handles Me.CloseUp
+    Private Sub PaddingEditor_CloseUp(sender As Object, e As DevExpress.XtraEditors.Controls.CloseUpEventArgs) Handles Me.CloseUp
         ObjectPadding = hkSelector.ObjectPadding
     End Sub
 
     ''' <summary>
     ''' Seeds the selector with the current value before the popup shows, so editing starts from it.
     ''' </summary>
-    Private Sub txtShortcut_Popup(sender As Object, e As EventArgs) Handles Me.Popup
+    Private Sub PaddingEditor_Popup(sender As Object, e As EventArgs) Handles Me.Popup
         hkSelector.ObjectPadding = ObjectPadding
         hkSelector.SetPadding(ObjectPadding)
     End Sub
@@ -83,7 +83,7 @@ Public Class PaddingEditor
 
     End Sub
 
-    Private Sub FontStyleEditor_Closed(sender As Object, e As DevExpress.XtraEditors.Controls.ClosedEventArgs) Handles Me.Closed
+    Private Sub PaddingEditor_Closed(sender As Object, e As DevExpress.XtraEditors.Controls.ClosedEventArgs) Handles Me.Closed
         ObjectPadding = hkSelector.ObjectPadding
     End Sub
 
