@@ -52,7 +52,7 @@ Public Class ToolStripCheckBox
         End Set
     End Property
 
-    Private Sub _Object_EditValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles _Object.CheckedChanged
+    Private Sub _Object_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles _Object.CheckedChanged
         ' Keeps the cached flag in step when the user clicks the box.
         _Checked = _Object.Checked
         RaiseEvent CheckChanged(sender, e)

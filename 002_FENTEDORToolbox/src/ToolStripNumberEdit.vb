@@ -87,7 +87,7 @@ Public Class ToolStripNumberEdit
         End Get
     End Property
 
-    Private Sub _Object_EditValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles _Object.ValueChanged
+    Private Sub _Object_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles _Object.ValueChanged
         _Value = _Object.Value
         RaiseEvent ValueChanged(sender, e)
     End Sub

@@ -91,7 +91,7 @@ Public Class ToolStripTrackBar
         End Get
     End Property
 
-    Private Sub _Object_EditValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles _Object.ValueChanged
+    Private Sub _Object_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles _Object.ValueChanged
         ' Keeps the cached value in step when the user drags the slider.
         _Value = _Object.Value
         RaiseEvent ValueChanged(sender, e)
