@@ -350,9 +350,9 @@ Public Class RGB
     Public Function ToYCbCr() As YCbCr
         ' Y lies in 0 to 1, and Cb and Cr lie roughly in -0.5 to 0.5. White gives Y = 1.0, Cb = 0,
         ' Cr = 0, because each row of weights sums to 1 or 0.
-        Dim r1 As Single = CSng(Red) / CSng(255)
-        Dim g1 As Single = CSng(Green) / CSng(255)
-        Dim b1 As Single = CSng(Blue) / CSng(255)
+        Dim r1 As Single = CSng(Red) / 255
+        Dim g1 As Single = CSng(Green) / 255
+        Dim b1 As Single = CSng(Blue) / 255
         Dim y1 As Single = CSng(0.2989 * r1 + 0.5866 * g1 + 0.1145 * b1)
         Dim cb1 As Single = CSng(-0.1687 * r1 - 0.3313 * g1 + 0.5 * b1)
         Dim cr1 As Single = CSng(0.5 * r1 - 0.4184 * g1 - 0.0816 * b1)
