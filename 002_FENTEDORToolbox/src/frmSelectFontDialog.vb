@@ -29,7 +29,7 @@ Friend Class frmSelectFontDialog
     ''' Runs on Shown rather than Load, so a SelectedFont set by the caller before showing is the
     ''' one loaded into the controls.
     ''' </summary>
-    Private Sub frmFont_Load(sender As Object, e As EventArgs) Handles MyBase.Shown
+    Private Sub frmSelectFontDialog_Shown(sender As Object, e As EventArgs) Handles MyBase.Shown
         Me.Text = My.Resources.FontDialogResource.LblFont
         gbPreview.Text = My.Resources.FontDialogResource.LblSample
         gbSettings.Text = My.Resources.FontDialogResource.LblFontSettings
