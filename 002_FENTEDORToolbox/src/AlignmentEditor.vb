@@ -37,14 +37,14 @@ Public Class AlignmentEditor
 #End Region
 
 #Region "Methods"
-    Private Sub txtShortcut_CloseUp(sender As Object, e As DevExpress.XtraEditors.Controls.CloseUpEventArgs) Handles Me.CloseUp
+    Private Sub AlignmentEditor_CloseUp(sender As Object, e As DevExpress.XtraEditors.Controls.CloseUpEventArgs) Handles Me.CloseUp
         ' Restores the text to the committed Alignment after the popup closes, unless the selector
         ' reports Modified.
         If hkSelector.Modified Then Exit Sub
         Me.Text = Alignment.ToString
     End Sub
 
-    Private Sub txtShortcut_Popup(sender As Object, e As EventArgs) Handles Me.Popup
+    Private Sub AlignmentEditor_Popup(sender As Object, e As EventArgs) Handles Me.Popup
         ' Cleared on every open so a flag left from an earlier popup cannot block the restore on
         ' close.
         hkSelector.Modified = False
@@ -56,7 +56,7 @@ Public Class AlignmentEditor
         Try
             Dim btnColl As DevExpress.XtraEditors.Controls.EditorButtonCollection
             'Set up btn
-            btnColl = DirectCast(Me.Properties, RepositoryItemButtonEdit).Buttons
+            btnColl = Me.Properties.Buttons
             ' Replaces the designer's Combo button with a single Glyph button, so btnColl(0) is
             ' that button.
             btnColl.Clear()
@@ -74,7 +74,7 @@ Public Class AlignmentEditor
             Me.Properties.PopupControl = Me.PopupContainerControl1
             Me.Properties.PopupSizeable = False
             'set the size of the popup editor
-            CType(Me.Properties, DevExpress.XtraEditors.Repository.RepositoryItemPopupBase).PopupFormSize = New System.Drawing.Size(200, 160)
+            Me.Properties.PopupFormSize = New System.Drawing.Size(200, 160)
             Me.Properties.ShowPopupCloseButton = False
         Catch ex As Exception
 

@@ -29,7 +29,7 @@ Friend Class frmSelectFontDialog
     ''' Runs on Shown rather than Load, so a SelectedFont set by the caller before showing is the
     ''' one loaded into the controls.
     ''' </summary>
-    Private Sub frmFont_Load(sender As Object, e As EventArgs) Handles MyBase.Shown
+    Private Sub frmSelectFontDialog_Shown(sender As Object, e As EventArgs) Handles MyBase.Shown
         Me.Text = My.Resources.FontDialogResource.LblFont
         gbPreview.Text = My.Resources.FontDialogResource.LblSample
         gbSettings.Text = My.Resources.FontDialogResource.LblFontSettings
@@ -61,7 +61,7 @@ Friend Class frmSelectFontDialog
         ' Empty or non-numeric text keeps the current size.
         If lstSizes.Text <> "" AndAlso IsNumeric(lstSizes.Text) Then FSize = CInt(lstSizes.Text)
         Dim FName As String = SelectedFont.Name
-        If lstFonts.Text <> "" Then FName = CStr(lstFonts.Text)
+        If lstFonts.Text <> "" Then FName = lstFonts.Text
         Dim FStyle As Drawing.FontStyle
         If chkBold.Checked Then FStyle = FStyle Or FontStyle.Bold
         If chkItalic.Checked Then FStyle = FStyle Or FontStyle.Italic
@@ -70,8 +70,7 @@ Friend Class frmSelectFontDialog
         ' A size of zero or less makes the Font constructor throw, and the form's own font is used
         ' instead.
         Try
-            Dim NFont As New Drawing.Font(FName, FSize, FStyle)
-            Return NFont
+            Return New Drawing.Font(FName, FSize, FStyle)
         Catch ex As Exception
             Return Me.Font
         End Try
